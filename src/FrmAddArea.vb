@@ -1,0 +1,5 @@
+' Placeholder until the dialog is written (issue 5).
+Public Class FrmAddArea
+    Inherits Form
+    Friend TextBox1 As New TextBox
+End Class

@@ -1,0 +1,175 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's forms the way the program does, on one thread with a message loop, in a fresh
+''' working folder: each session gets a new Dat.mdb and new default form instances (My.Forms keeps
+''' one set a thread). Each message box it sees is answered with Reply and its text kept in Messages,
+''' so no MsgBox or modal dialog hangs a test.
+''' </summary>
+Friend NotInheritable Class UiSession
+    Implements IDisposable
+
+    Public ReadOnly Messages As New List(Of String)
+    Public Reply As DialogResult = DialogResult.OK
+    Public ReadOnly Folder As String
+    Private ReadOnly oldFolder As String
+    Private ReadOnly uiThread As Thread
+    Private ReadOnly ready As New ManualResetEvent(False)
+    Private ReadOnly pending As New List(Of KeyValuePair(Of Func(Of Boolean), Action))
+    Private marshal As Control
+    Private failure As Exception
+
+    Public Sub New()
+        oldFolder = Environment.CurrentDirectory
+        Folder = Path.Combine(Path.GetTempPath(), "sysavex-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Environment.CurrentDirectory = Folder
+        SocketConnectState = False
+        SerialPortFrameBufCnt = 0
+        SerialPortRevStatus = 0
+        TcpRevFrmCnt = 0
+        TcpRevGetDataFlg = False
+        uiThread = New Thread(AddressOf MessageLoop)
+        uiThread.SetApartmentState(ApartmentState.STA)
+        uiThread.IsBackground = True
+        uiThread.Start()
+        ready.WaitOne()
+    End Sub
+
+    ''' <summary>The program's default form instances, as its own code sees them on the UI thread.</summary>
+    Public Shared ReadOnly Property Forms As SYSAVEX.My.MyProject.MyForms
+        Get
+            Return SYSAVEX.My.MyProject.Forms
+        End Get
+    End Property
+
+    Private Sub MessageLoop()
+        marshal = New Control()
+        marshal.CreateControl()
+        Dim watch As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler watch.Tick, AddressOf Watch_Tick
+        watch.Start()
+        ready.Set()
+        Application.Run()
+    End Sub
+
+    Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs)
+        For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If box.GetType().Name = "MessageBoxForm" AndAlso box.Visible AndAlso box.DialogResult = DialogResult.None Then
+                Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)))
+                box.DialogResult = Reply
+            End If
+        Next
+        For Each item In pending.ToList()
+            If item.Key.Invoke() Then
+                pending.Remove(item)
+                Try
+                    item.Value.Invoke()
+                Catch ex As Exception
+                    failure = ex
+                End Try
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs code on the UI thread and rethrows what it throws.</summary>
+    Public Sub Run(ByVal action As Action)
+        Dim thrown As Exception = Nothing
+        marshal.Invoke(New MethodInvoker(Sub()
+                                             Try
+                                                 action()
+                                             Catch ex As Exception
+                                                 thrown = ex
+                                             End Try
+                                         End Sub))
+        If thrown Is Nothing Then thrown = Interlocked.Exchange(failure, Nothing)
+        If thrown IsNot Nothing Then Throw New Exception(thrown.ToString(), thrown)
+    End Sub
+
+    Public Function Run(Of T)(ByVal query As Func(Of T)) As T
+        Dim result As T
+        Run(Sub() result = query())
+        Return result
+    End Function
+
+    ''' <summary>Runs action on the UI thread, inside whatever modal loop is running, once condition holds.</summary>
+    Public Sub DoWhen(ByVal condition As Func(Of Boolean), ByVal action As Action)
+        Run(Sub() pending.Add(New KeyValuePair(Of Func(Of Boolean), Action)(condition, action)))
+    End Sub
+
+    ''' <summary>Waits, with the UI thread running, until condition (checked on the UI thread) holds.</summary>
+    Public Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(seconds)
+        Do
+            If Run(condition) Then Return True
+            Thread.Sleep(50)
+        Loop While DateTime.Now < deadline
+        Return False
+    End Function
+
+    ''' <summary>Raises a control's or menu item's Click, so its own handler runs as on a user's click.</summary>
+    Public Shared Sub Click(ByVal target As Object)
+        Raise(target, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Makes the cell current and raises CellContentClick on it, as a user's click does.</summary>
+    Public Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(column, row))
+    End Sub
+
+    Public Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>Runs a query on the session's Dat.mdb; values bind to the ? marks in order.</summary>
+    Public Function Query(ByVal sql As String, ParamArray values() As Object) As List(Of Object())
+        Dim rows As New List(Of Object())
+        Dim connection As New OleDbConnection("Data Source=" & Path.Combine(Folder, "Dat.mdb"))
+        connection.Open()
+        Try
+            Dim command As New OleDbCommand(sql, connection)
+            For Each value As Object In values
+                command.Parameters.AddWithValue("?", value)
+            Next
+            If Not sql.TrimStart().StartsWith("select", StringComparison.OrdinalIgnoreCase) Then
+                command.ExecuteNonQuery()
+                Return rows
+            End If
+            Dim reader As OleDbDataReader = command.ExecuteReader()
+            While reader.Read()
+                Dim row As New List(Of Object)
+                Try
+                    For i As Integer = 0 To 200
+                        row.Add(reader(i))
+                    Next
+                Catch ex As Exception
+                End Try
+                rows.Add(row.ToArray())
+            End While
+        Finally
+            connection.Close()
+        End Try
+        Return rows
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            Run(Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                        f.Dispose()
+                    Next
+                    SocketClose()
+                End Sub)
+        Finally
+            marshal.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
+            uiThread.Join(5000)
+            Environment.CurrentDirectory = oldFolder
+            Try
+                Directory.Delete(Folder, True)
+            Catch ex As IOException
+            End Try
+        End Try
+    End Sub
+End Class
