@@ -248,8 +248,9 @@ Partial Public Class FrmNet
     Public Sub AddClientToListBox(ByVal s As String)
 
         ' Grid changes must happen on the UI thread. Invoke blocks the socket thread until the row
-        ' is added.
-        If (DataGridView1.InvokeRequired) Then
+        ' is added. A closed dialog has no handle to invoke on (Mono still reports InvokeRequired
+        ' then), so the change is made here.
+        If (DataGridView1.IsHandleCreated AndAlso DataGridView1.InvokeRequired) Then
             Dim d As New AddClientToList(AddressOf AddClientToListBox)
             Me.Invoke(d, New Object() {s})
         Else
@@ -263,7 +264,7 @@ Partial Public Class FrmNet
     Private Sub DeleteClientFromListBox(ByVal s As String)
 
 
-        If (DataGridView1.InvokeRequired) Then
+        If (DataGridView1.IsHandleCreated AndAlso DataGridView1.InvokeRequired) Then
             Dim d As New DeletClientFromList(AddressOf DeleteClientFromListBox)
             Me.Invoke(d, New Object() {s})
         Else
@@ -282,7 +283,7 @@ Partial Public Class FrmNet
     Public Delegate Sub AddRecvToText(ByVal s() As Byte)
     Private Sub AddRecvToTextBox(ByVal ReceivedByte() As Byte)
 
-        If (Me.InvokeRequired) Then
+        If (Me.IsHandleCreated AndAlso Me.InvokeRequired) Then
             Dim d As New AddRecvToText(AddressOf AddRecvToTextBox)
             Me.Invoke(d, New Object() {ReceivedByte})
         Else

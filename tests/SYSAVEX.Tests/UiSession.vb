@@ -64,11 +64,16 @@ Friend NotInheritable Class UiSession
         For Each item In pending.ToList()
             If item.Key.Invoke() Then
                 pending.Remove(item)
-                Try
-                    item.Value.Invoke()
-                Catch ex As Exception
-                    failure = ex
-                End Try
+                ' Posted rather than run here, so that this timer goes on answering message boxes
+                ' while the action's own modal loops run.
+                Dim action As Action = item.Value
+                marshal.BeginInvoke(New MethodInvoker(Sub()
+                                                          Try
+                                                              action()
+                                                          Catch ex As Exception
+                                                              failure = ex
+                                                          End Try
+                                                      End Sub))
             End If
         Next
     End Sub

@@ -1,0 +1,78 @@
+Public Class NetworkTests
+    Private Shared Sub OpenNetDialog(ByVal ui As UiSession, ByVal mode As String, ByVal ip As String, ByVal port As Integer, ByVal press As Func(Of FrmNet, Button))
+        ui.DoWhen(Function() UiSession.Forms.FrmNet.Visible,
+                  Sub()
+                      Dim net = UiSession.Forms.FrmNet
+                      net.ComboBoxMode.SelectedItem = mode
+                      net.TextBoxIP.Text = ip
+                      net.TextBoxIPProt.Text = CStr(port)
+                      UiSession.Click(press(net))
+                      If net.Visible Then net.Hide()
+                  End Sub)
+        ui.Run(Sub() UiSession.Click(UiSession.Forms.frmMain.ToolStripButtonNet))
+    End Sub
+
+    <Fact>
+    Public Sub ClientModeConnectsSavesTheSettingsAndDisconnects()
+        Using ui As New UiSession(), gateway As New Gateway()
+            ui.Run(Sub() UiSession.Forms.frmMain.Show())
+            OpenNetDialog(ui, "客户端", "127.0.0.1", gateway.Port, Function(net) net.ButtonNet)
+            Assert.True(gateway.WaitLine("connected"))
+            Assert.Equal("连接成功", ui.Run(Function() UiSession.Forms.frmMain.ToolStripStatusLabel4.Text))
+            Assert.Equal({"127.0.0.1", CStr(gateway.Port), "客户端"}, ui.Query("select * from SaveIp").Single())
+
+            ' Opened again, the dialog shows the saved settings; 断开 closes the connection.
+            ui.Run(Sub() UiSession.Forms.FrmNet.Dispose())
+            ui.DoWhen(Function() UiSession.Forms.FrmNet.Visible,
+                      Sub()
+                          Dim net = UiSession.Forms.FrmNet
+                          Assert.Equal("127.0.0.1", net.TextBoxIP.Text)
+                          Assert.Equal(CStr(gateway.Port), net.TextBoxIPProt.Text)
+                          Assert.Equal("客户端", net.ComboBoxMode.Text)
+                          UiSession.Click(net.ButtonNet)
+                          net.Hide()
+                      End Sub)
+            ui.Run(Sub() UiSession.Click(UiSession.Forms.frmMain.ToolStripButtonNet))
+            Assert.True(gateway.WaitLine("connection closed"))
+            Assert.False(SocketConnectState)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ABadAddressIsRefused()
+        Using ui As New UiSession()
+            ui.Run(Sub() UiSession.Forms.frmMain.Show())
+            OpenNetDialog(ui, "客户端", "300.1.2.3", 5012, Function(net) net.ButtonNet)
+            Assert.True(ui.WaitFor(Function() ui.Messages.Contains("输入的IP地址不合法！")))
+            Assert.False(SocketConnectState)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ServerModeListensAndSearchesThroughTheGatewayThatConnects()
+        Using ui As New UiSession()
+            Dim port As Integer = Gateway.FreePort()
+            ui.Run(Sub() UiSession.Forms.frmMain.Show())
+            ' The dialog stays open while the gateway connects, as a user watches it listed there.
+            ui.DoWhen(Function() True, Sub() UiSession.Click(UiSession.Forms.frmMain.ToolStripButtonNet))
+            Assert.True(ui.WaitFor(Function() UiSession.Forms.FrmNet.Visible))
+            ui.Run(Sub()
+                       Dim net = UiSession.Forms.FrmNet
+                       net.ComboBoxMode.SelectedItem = "服务器"
+                       net.TextBoxIPProt.Text = CStr(port)
+                       UiSession.Click(net.ButtonServer)
+                   End Sub)
+            Assert.Equal("监听", ui.Run(Function() UiSession.Forms.frmMain.ToolStripStatusLabel4.Text))
+            Using gateway As New Gateway("connect", port)
+                Assert.True(ui.WaitFor(Function() UiSession.Forms.FrmNet.DataGridView1.Rows.Count = 1))
+                ui.Run(Sub() UiSession.Forms.FrmNet.Hide())
+                ui.Run(Sub()
+                           UiSession.Forms.FrmSearch.Show()
+                           UiSession.Click(UiSession.Forms.FrmSearch.ToolStripButton1)
+                       End Sub)
+                Assert.True(gateway.WaitLine("01 search start"))
+                Assert.True(ui.WaitFor(Function() UiSession.Forms.FrmSearch.DataGridView1.Rows.Count = 3), String.Join("|", gateway.Lines()))
+            End Using
+        End Using
+    End Sub
+End Class
