@@ -237,7 +237,7 @@ Partial Public Class FrmNet
             Exit Sub
         End If
 
-        AddRecvToTextBox(state.buffer)
+        AddRecvToTextBox(state.buffer.Take(AsynCount).ToArray())
         ' The same buffer is reused. The next receive is posted only after the blocking Invoke in
         ' AddRecvToTextBox has handed this data on.
         s.BeginReceive(state.buffer, 0, 256, 0, AddressOf ReadCallback, state)
@@ -287,7 +287,7 @@ Partial Public Class FrmNet
             Dim d As New AddRecvToText(AddressOf AddRecvToTextBox)
             Me.Invoke(d, New Object() {ReceivedByte})
         Else
-            ' The second argument is the last index, 256 for a receive buffer, not the byte count.
+            ' The second argument is the last index of the bytes received, not the byte count.
             ' ServerSocketSend uses the same convention.
             rDataChange(ReceivedByte, ReceivedByte.Length - 1)
         End If

@@ -28,6 +28,7 @@ Module NetworkModule
     Public Const TcpRevByteSize As Short = 256
     Public TcpRevFrmSize As Short = 50
     Public TcpRevBuffer(TcpRevFrmSize, TcpRevByteSize) As Byte
+    Public TcpRevLen(TcpRevFrmSize) As Short
     Public TcpRevFrmCnt As Short = 0
     Public TcpRevGetDataFlg As Boolean = False
 
@@ -72,8 +73,7 @@ Module NetworkModule
         Try
             If Sockets.Connected Then
                 Do While SocketConnectState
-                    Sockets.Receive(RevstrAry, RevstrAry.Length, SocketFlags.None)
-                    rDataChange(RevstrAry, RevstrAry.Length - 1)
+                    rDataChange(RevstrAry, Sockets.Receive(RevstrAry, RevstrAry.Length, SocketFlags.None) - 1)
                     For I = 0 To RevstrAry.Length - 1
                         RevstrAry(I) = 0
                     Next
@@ -91,6 +91,7 @@ Module NetworkModule
         For I = 0 To len
             TcpRevBuffer(TcpRevFrmCnt, I) = NetRev(I)
         Next
+        TcpRevLen(TcpRevFrmCnt) = len
         TcpRevFrmCnt = TcpRevFrmCnt + 1
         If (TcpRevFrmCnt > TcpRevFrmSize) Then
             TcpRevFrmCnt = TcpRevFrmSize
@@ -111,7 +112,7 @@ Module NetworkModule
             Dim I As Short
             Dim RevDataFlg As Boolean = False
             If TcpRevFrmCnt > 0 Then
-                For I = 0 To 255
+                For I = 0 To TcpRevLen(0)
                     RevData = TcpRevBuffer(0, I)
                     If SerialPortRevStatus = 2 Then
                         SerialPortBuffer(SerialPortFrameBufCnt, SerialPortBufferCnt) = RevData
@@ -159,10 +160,11 @@ Module NetworkModule
                 For J = 0 To (256)
                     TcpRevBuffer(I, J) = TcpRevBuffer(I + 1, J)
                 Next
+                TcpRevLen(I) = TcpRevLen(I + 1)
             Next
             Dim RevDataFlg As Boolean = False
             If TcpRevFrmCnt > 0 Then
-                For I = 0 To 255
+                For I = 0 To TcpRevLen(0)
                     RevData = TcpRevBuffer(0, I)
                     If SerialPortRevStatus = 2 Then
                         SerialPortBuffer(SerialPortFrameBufCnt, SerialPortBufferCnt) = RevData

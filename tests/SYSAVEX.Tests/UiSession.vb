@@ -17,8 +17,10 @@ Friend NotInheritable Class UiSession
     Private ReadOnly uiThread As Thread
     Private ReadOnly ready As New ManualResetEvent(False)
     Private ReadOnly pending As New List(Of KeyValuePair(Of Func(Of Boolean), Action))
+    Private ReadOnly answered As New HashSet(Of Form)
     Private marshal As Control
     Private failure As Exception
+    Private closed As Boolean
 
     Public Sub New()
         oldFolder = Environment.CurrentDirectory
@@ -55,10 +57,13 @@ Friend NotInheritable Class UiSession
     End Sub
 
     Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs)
+        If closed Then Exit Sub
         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If box.GetType().Name = "MessageBoxForm" AndAlso box.Visible AndAlso box.DialogResult = DialogResult.None Then
+            If box.GetType().Name = "MessageBoxForm" AndAlso box.Visible AndAlso answered.Add(box) Then
                 Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)))
-                box.DialogResult = Reply
+                ' Answered on the box's own thread: the socket threads show theirs too.
+                Dim result As DialogResult = Reply
+                box.BeginInvoke(New MethodInvoker(Sub() box.DialogResult = result))
             End If
         Next
         For Each item In pending.ToList()
@@ -168,6 +173,7 @@ Friend NotInheritable Class UiSession
                     SocketClose()
                 End Sub)
         Finally
+            closed = True
             marshal.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
             uiThread.Join(5000)
             Environment.CurrentDirectory = oldFolder
