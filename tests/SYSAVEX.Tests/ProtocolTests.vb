@@ -3,7 +3,7 @@ Imports System.Net.Sockets
 
 Public Class ProtocolTests
     ''' <summary>Connects the program through 连接 to a socket of the test's own that plays the gateway byte by byte.</summary>
-    Private Shared Function ConnectRawPeer(ByVal ui As UiSession) As Socket
+    Friend Shared Function ConnectRawPeer(ByVal ui As UiSession) As Socket
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
         ui.Run(Sub()

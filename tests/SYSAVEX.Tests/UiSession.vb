@@ -58,6 +58,15 @@ Friend NotInheritable Class UiSession
 
     Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs)
         If closed Then Exit Sub
+        Try
+            AnswerBoxes()
+            RunPending()
+        Catch ex As Exception
+            failure = ex
+        End Try
+    End Sub
+
+    Private Sub AnswerBoxes()
         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If box.GetType().Name = "MessageBoxForm" AndAlso box.Visible AndAlso answered.Add(box) Then
                 Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)))
@@ -66,6 +75,9 @@ Friend NotInheritable Class UiSession
                 box.BeginInvoke(New MethodInvoker(Sub() box.DialogResult = result))
             End If
         Next
+    End Sub
+
+    Private Sub RunPending()
         For Each item In pending.ToList()
             If item.Key.Invoke() Then
                 pending.Remove(item)
