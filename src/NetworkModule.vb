@@ -32,7 +32,14 @@ Module NetworkModule
     Public TcpRevFrmCnt As Short = 0
     Public TcpRevGetDataFlg As Boolean = False
 
+    ''' <summary>
+    ''' The main window the receive side hands its data to. Read on a socket thread, the default
+    ''' instance frmMain would be a new window of that thread, so it is kept here from the UI thread.
+    ''' </summary>
+    Private MainForm As frmMain
+
     Public Sub NetWorkDataStruct_Init()
+        MainForm = frmMain
     End Sub
 
     Public Sub SocketIsIP(ByVal IpNumber As String)
@@ -103,10 +110,10 @@ Module NetworkModule
 
     Delegate Sub myDelegate(ByVal myString As UInteger)
     Public Sub StartRevEvt()
-        If frmMain.InvokeRequired Then
+        If MainForm.InvokeRequired Then
             Dim myHandle As myDelegate
             myHandle = New myDelegate(AddressOf StartRevEvt)
-            frmMain.Invoke(myHandle, 0UI)
+            MainForm.Invoke(myHandle, 0UI)
         Else
             Dim RevData As Byte
             Dim I As Short

@@ -175,6 +175,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub frmMain_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+        Call NetWorkDataStruct_Init()
         Call LoadDeviceList()
         Call LoadFunTab()
     End Sub
