@@ -239,7 +239,7 @@ Partial Public Class frmMain
       Dim SceneName As String
       For index2 As Int16 = 0 To DataGridViewScene.Rows.Count - 1
         SceneName = DataGridViewScene.Rows(index2).Cells(3).Value
-        sqlstr = "Update Scene Set 场景名称= ? WHERE 场景号 = " & Val(DataGridViewScene.Rows(index2).Cells(2).Value) & "And AreaID=" & AreaID
+        sqlstr = "Update Scene Set 场景名称= ? WHERE 场景号 = " & Val(DataGridViewScene.Rows(index2).Cells(2).Value) & " And AreaID=" & AreaID
         SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
         ' An empty name cell is written as an empty string instead of Nothing.
         SqlCommand.Parameters.AddWithValue("?", If(SceneName, ""))

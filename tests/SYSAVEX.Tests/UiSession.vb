@@ -17,8 +17,10 @@ Friend NotInheritable Class UiSession
     Private ReadOnly uiThread As Thread
     Private ReadOnly ready As New ManualResetEvent(False)
     Private ReadOnly pending As New List(Of KeyValuePair(Of Func(Of Boolean), Action))
+    Private ReadOnly answered As New HashSet(Of Form)
     Private marshal As Control
     Private failure As Exception
+    Private closed As Boolean
 
     Public Sub New()
         oldFolder = Environment.CurrentDirectory
@@ -55,20 +57,40 @@ Friend NotInheritable Class UiSession
     End Sub
 
     Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs)
+        If closed Then Exit Sub
+        Try
+            AnswerBoxes()
+            RunPending()
+        Catch ex As Exception
+            failure = ex
+        End Try
+    End Sub
+
+    Private Sub AnswerBoxes()
         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If box.GetType().Name = "MessageBoxForm" AndAlso box.Visible AndAlso box.DialogResult = DialogResult.None Then
+            If box.GetType().Name = "MessageBoxForm" AndAlso box.Visible AndAlso answered.Add(box) Then
                 Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)))
-                box.DialogResult = Reply
+                ' Answered on the box's own thread: the socket threads show theirs too.
+                Dim result As DialogResult = Reply
+                box.BeginInvoke(New MethodInvoker(Sub() box.DialogResult = result))
             End If
         Next
+    End Sub
+
+    Private Sub RunPending()
         For Each item In pending.ToList()
             If item.Key.Invoke() Then
                 pending.Remove(item)
-                Try
-                    item.Value.Invoke()
-                Catch ex As Exception
-                    failure = ex
-                End Try
+                ' Posted rather than run here, so that this timer goes on answering message boxes
+                ' while the action's own modal loops run.
+                Dim action As Action = item.Value
+                marshal.BeginInvoke(New MethodInvoker(Sub()
+                                                          Try
+                                                              action()
+                                                          Catch ex As Exception
+                                                              failure = ex
+                                                          End Try
+                                                      End Sub))
             End If
         Next
     End Sub
@@ -163,6 +185,7 @@ Friend NotInheritable Class UiSession
                     SocketClose()
                 End Sub)
         Finally
+            closed = True
             marshal.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
             uiThread.Join(5000)
             Environment.CurrentDirectory = oldFolder
