@@ -80,7 +80,7 @@ Module NetworkModule
                 Loop
             End If
         Catch ex As Exception
-            MsgBox("连接断开，请重新连接！", MsgBoxStyle.Information, "提示！")
+            If SocketConnectState Then MsgBox("连接断开，请重新连接！", MsgBoxStyle.Information, "提示！")
         End Try
     End Sub
 
@@ -223,9 +223,9 @@ Module NetworkModule
     Public Sub SocketClose()
         If SocketConnectState Then
             Try
+                SocketConnectState = False
                 Sockets.Close()
                 CreateThread.Abort()
-                SocketConnectState = False
             Catch ex As Exception
                 MessageBox.Show("服务器程序可能不存在！", "错误提示！")
             End Try
