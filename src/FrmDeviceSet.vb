@@ -58,7 +58,8 @@ Public Class FrmDeviceSet
 
         ' Setting the index raises SelectedIndexChanged, which builds the key list and the map
         ' before the sync below.
-        ComboBox1.SelectedIndex = frmMain.DataGridView1.CurrentRow.Index
+        ' The combo lists only devices with keys, so the clicked device is found by its address.
+        ComboBox1.SelectedIndex = Math.Max(ComboBox1.FindString(frmMain.DataGridView1.CurrentRow.Cells(1).Value & " "), 0)
         ' This runs the row-click sync for the current row. e is not used there, so Nothing is
         ' passed.
         DataGridView1_MouseClick(sender, Nothing)

@@ -271,7 +271,7 @@ Partial Public Class frmMain
                     SerialPortSendBuffer(5) = Val(FrmDeviceSet.DataGridView3.Rows(DeviceRow).Cells(0).Value)      '设备地址
                     SerialPortSendBuffer(6) = Val(FrmDeviceSet.DataGridView3.Rows(DeviceRow).Cells(1).Value) - 1      '通道号
 
-                    If FrmDeviceSet.GetAttrType(FrmDeviceSet.DataGridView3.Rows(DeviceRow).Cells(3).Value.ToString) <> &HFF Then      '检测功能
+                    If FrmDeviceSet.GetAttrType(FrmEditFunTab.SearchFun(FrmDeviceSet.DataGridView3.Rows(DeviceRow).Cells(3).Value.ToString)) <> &HFF Then      '检测功能
                         ' If SearchFun no longer finds the name, the whole save stops. DeviceRow
                         ' goes back to 0, so the next save starts from the first row.
                         If FrmEditFunTab.SearchFun(FrmDeviceSet.DataGridView3.Rows(DeviceRow).Cells(3).Value.ToString) = "" Then      '属性名称被改
