@@ -13,3 +13,5 @@ CREATE TABLE TimeSceneControl (时刻表号 INTEGER, 小时 INTEGER, 分钟 INTE
 CREATE TABLE OtherParaTab (DeviceID INTEGER, 拔卡延时 TEXT, 门磁1延时 TEXT, 红外1延时 TEXT, 门磁2延时 TEXT, 红外2延时 TEXT, 红外3延时 TEXT, 总关开夜灯 INTEGER, 允许任意键 INTEGER, 窗帘工作时间 INTEGER);
 CREATE TABLE AnyKeyAttr (DeviceID INTEGER, 序号 INTEGER, 回路属性 TEXT);
 INSERT INTO Area (区域号, 区域名称) VALUES (1, '区域1');
+CREATE TABLE TimerWorkDay (事件号 INTEGER, 备注 TEXT, 日期 TEXT, 时刻表号 INTEGER);
+CREATE TABLE TimerDayTab (序号 INTEGER, 小时 TEXT, 分钟 TEXT);

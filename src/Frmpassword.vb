@@ -1,4 +1,2 @@
-' Placeholder until the form is written.
 Public Class Frmpassword
-    Inherits Form
 End Class
