@@ -80,7 +80,10 @@ Module NetworkModule
         Try
             If Sockets.Connected Then
                 Do While SocketConnectState
-                    rDataChange(RevstrAry, Sockets.Receive(RevstrAry, RevstrAry.Length, SocketFlags.None) - 1)
+                    ' Receive gives 0 bytes once the gateway has closed the connection.
+                    Dim RevCount As Integer = Sockets.Receive(RevstrAry, RevstrAry.Length, SocketFlags.None)
+                    If RevCount = 0 Then Throw New SocketException(10054)
+                    rDataChange(RevstrAry, RevCount - 1)
                     For I = 0 To RevstrAry.Length - 1
                         RevstrAry(I) = 0
                     Next
@@ -234,7 +237,9 @@ Module NetworkModule
             Try
                 SocketConnectState = False
                 Sockets.Close()
-                CreateThread.Abort()
+                ' The closed socket ends the receive thread by itself; Mono can crash on aborting a
+                ' thread that is ending, so it is aborted only when it does not end.
+                If Not CreateThread.Join(1000) Then CreateThread.Abort()
             Catch ex As Exception
                 MessageBox.Show("服务器程序可能不存在！", "错误提示！")
             End Try

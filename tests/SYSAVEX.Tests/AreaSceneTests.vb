@@ -1,7 +1,7 @@
 Public Class AreaSceneTests
     <Fact>
     Public Sub AddedAreaGetsCircuitsAndSaveStoresThemAndSendsAreaFrames()
-        Using ui As New UiSession(), gateway As New Gateway()
+        Using gateway As New Gateway(), ui As New UiSession()
             AddDevice(ui, 1, 8, "")
             ui.Run(Sub() UiSession.Forms.frmMain.Show())
             gateway.ConnectClient(ui)
@@ -47,7 +47,7 @@ Public Class AreaSceneTests
 
     <Fact>
     Public Sub AddedSceneLevelsAreSavedAndSentAndItsTriggerIsSent()
-        Using ui As New UiSession(), gateway As New Gateway()
+        Using gateway As New Gateway(), ui As New UiSession()
             AddDevice(ui, 1, 4, "1")
             ui.Run(Sub() UiSession.Forms.frmMain.Show())
             gateway.ConnectClient(ui)
@@ -91,7 +91,7 @@ Public Class AreaSceneTests
 
     <Fact>
     Public Sub SceneOfMoreThan32CircuitsIsSentInBlocks()
-        Using ui As New UiSession(), gateway As New Gateway()
+        Using gateway As New Gateway(), ui As New UiSession()
             AddDevice(ui, 1, 40, "1")
             ui.Query("INSERT INTO Scene (AreaID,场景号,场景名称) values (?,?,?)", 1, 1, "全开")
             ui.Run(Sub() UiSession.Forms.frmMain.Show())

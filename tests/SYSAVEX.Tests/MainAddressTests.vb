@@ -1,7 +1,7 @@
 Public Class MainAddressTests
     <Fact>
     Public Sub ReadShowsTheB2ReplyAndSetSendsTheNewAddress()
-        Using ui As New UiSession(), gateway As New Gateway()
+        Using gateway As New Gateway(), ui As New UiSession()
             ui.Run(Sub() UiSession.Forms.frmMain.Show())
             gateway.ConnectClient(ui)
             ui.Run(Sub()

@@ -14,7 +14,7 @@ Public Class NetworkTests
 
     <Fact>
     Public Sub ClientModeConnectsSavesTheSettingsAndDisconnects()
-        Using ui As New UiSession(), gateway As New Gateway()
+        Using gateway As New Gateway(), ui As New UiSession()
             ui.Run(Sub() UiSession.Forms.frmMain.Show())
             OpenNetDialog(ui, "客户端", "127.0.0.1", gateway.Port, Function(net) net.ButtonNet)
             Assert.True(gateway.WaitLine("connected"))

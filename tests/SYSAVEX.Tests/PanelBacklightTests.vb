@@ -1,7 +1,7 @@
 Public Class PanelBacklightTests
     <Fact>
     Public Sub SaveSendsTheBacklightOfTheChosenPanel()
-        Using ui As New UiSession(), gateway As New Gateway()
+        Using gateway As New Gateway(), ui As New UiSession()
             ui.Query("INSERT INTO DeviceList (设备地址,设备编号,设备名称,日期,备注) values (?,?,?,?,?), (?,?,?,?,?), (?,?,?,?,?)",
                      1, &H1008, "主机设备", "", "", 3, &H3102, "智能面板", "", "", 5, &H3102, "智能面板", "", "")
             ui.Run(Sub() UiSession.Forms.frmMain.Show())

@@ -1,7 +1,7 @@
 Public Class TimerTests
     <Fact>
     Public Sub TimePointsAndATimetableSceneAreStoredSentAsOAAndShownAgain()
-        Using ui As New UiSession(), gateway As New Gateway()
+        Using gateway As New Gateway(), ui As New UiSession()
             ui.Query("INSERT INTO Scene (AreaID,场景号,场景名称) values (?,?,?)", 1, 1, "Evening")
             ui.Run(Sub() UiSession.Forms.frmMain.Show())
             gateway.ConnectClient(ui)
@@ -54,7 +54,7 @@ Public Class TimerTests
 
     <Fact>
     Public Sub WorkDaysAreSentAs08AndThe85RepliesFillTheGrid()
-        Using ui As New UiSession(), gateway As New Gateway()
+        Using gateway As New Gateway(), ui As New UiSession()
             ui.Run(Sub() UiSession.Forms.frmMain.Show())
             gateway.ConnectClient(ui)
             ui.Run(Sub()

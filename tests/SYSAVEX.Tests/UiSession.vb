@@ -3,9 +3,9 @@ Imports System.Threading
 
 ''' <summary>
 ''' Runs the program's forms the way the program does, on one thread with a message loop, in a fresh
-''' working folder: each session gets a new Dat.mdb and new default form instances (My.Forms keeps
-''' one set a thread). Each message box it sees is answered with Reply and its text kept in Messages,
-''' so no MsgBox or modal dialog hangs a test.
+''' working folder: each session gets a new Dat.mdb and, since the forms of the one before are all
+''' disposed, new default form instances. Each message box it sees is answered with Reply and its
+''' text kept in Messages, so no MsgBox or modal dialog hangs a test.
 ''' </summary>
 Friend NotInheritable Class UiSession
     Implements IDisposable
@@ -14,13 +14,14 @@ Friend NotInheritable Class UiSession
     Public Reply As DialogResult = DialogResult.OK
     Public ReadOnly Folder As String
     Private ReadOnly oldFolder As String
-    Private ReadOnly uiThread As Thread
-    Private ReadOnly ready As New ManualResetEvent(False)
     Private ReadOnly pending As New List(Of KeyValuePair(Of Func(Of Boolean), Action))
-    Private ReadOnly answered As New HashSet(Of Form)
-    Private marshal As Control
     Private failure As Exception
-    Private closed As Boolean
+
+    ' One UI thread serves every session: My.Forms keeps one set of forms a thread, and Mono's X11
+    ' driver does not take well to many threads with windows.
+    Private Shared marshal As Control
+    Private Shared current As UiSession
+    Private Shared ReadOnly answered As New HashSet(Of Form)
 
     Public Sub New()
         oldFolder = Environment.CurrentDirectory
@@ -32,7 +33,21 @@ Friend NotInheritable Class UiSession
         SerialPortRevStatus = 0
         TcpRevFrmCnt = 0
         TcpRevGetDataFlg = False
-        uiThread = New Thread(AddressOf MessageLoop)
+        If marshal Is Nothing Then StartUiThread()
+        current = Me
+    End Sub
+
+    Private Shared Sub StartUiThread()
+        Dim ready As New ManualResetEvent(False)
+        Dim uiThread As New Thread(Sub()
+                                       marshal = New Control()
+                                       marshal.CreateControl()
+                                       Dim watch As New System.Windows.Forms.Timer With {.Interval = 50}
+                                       AddHandler watch.Tick, AddressOf Watch_Tick
+                                       watch.Start()
+                                       ready.Set()
+                                       Application.Run()
+                                   End Sub)
         uiThread.SetApartmentState(ApartmentState.STA)
         uiThread.IsBackground = True
         uiThread.Start()
@@ -46,34 +61,37 @@ Friend NotInheritable Class UiSession
         End Get
     End Property
 
-    Private Sub MessageLoop()
-        marshal = New Control()
-        marshal.CreateControl()
-        Dim watch As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler watch.Tick, AddressOf Watch_Tick
-        watch.Start()
-        ready.Set()
-        Application.Run()
-    End Sub
-
-    Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs)
-        If closed Then Exit Sub
+    Private Shared Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs)
+        Dim session As UiSession = current
+        If session Is Nothing Then Exit Sub
         Try
-            AnswerBoxes()
-            RunPending()
+            session.AnswerBoxes()
+        Catch ex As InvalidOperationException
+            ' Another thread changed the list of open forms meanwhile: the next tick looks again.
+        End Try
+        Try
+            session.RunPending()
         Catch ex As Exception
-            failure = ex
+            session.failure = ex
         End Try
     End Sub
 
     Private Sub AnswerBoxes()
         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If box.GetType().Name = "MessageBoxForm" AndAlso box.Visible AndAlso answered.Add(box) Then
+            If Not box.Visible OrElse answered.Contains(box) Then Continue For
+            Dim result As DialogResult = Reply
+            If box.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box)))
-                ' Answered on the box's own thread: the socket threads show theirs too.
-                Dim result As DialogResult = Reply
-                box.BeginInvoke(New MethodInvoker(Sub() box.DialogResult = result))
+            ElseIf TypeOf box Is ThreadExceptionDialog Then
+                ' An exception the program did not catch fails the test instead of hanging it.
+                failure = New Exception("The program showed an exception dialog: " & String.Join(" ", box.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                result = DialogResult.Abort
+            Else
+                Continue For
             End If
+            answered.Add(box)
+            ' Answered on the box's own thread: the socket threads show theirs too.
+            box.BeginInvoke(New MethodInvoker(Sub() box.DialogResult = result))
         Next
     End Sub
 
@@ -98,13 +116,17 @@ Friend NotInheritable Class UiSession
     ''' <summary>Runs code on the UI thread and rethrows what it throws.</summary>
     Public Sub Run(ByVal action As Action)
         Dim thrown As Exception = Nothing
-        marshal.Invoke(New MethodInvoker(Sub()
-                                             Try
-                                                 action()
-                                             Catch ex As Exception
-                                                 thrown = ex
-                                             End Try
-                                         End Sub))
+        Dim started As IAsyncResult = marshal.BeginInvoke(New MethodInvoker(Sub()
+                                                                                Try
+                                                                                    action()
+                                                                                Catch ex As Exception
+                                                                                    thrown = ex
+                                                                                End Try
+                                                                            End Sub))
+        ' A modal window that nothing answers fails the test instead of hanging the run.
+        If Not started.AsyncWaitHandle.WaitOne(60000) Then
+            Throw New TimeoutException("The UI thread is stuck; open windows: " & String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.GetType().Name & " " & f.Text)))
+        End If
         If thrown Is Nothing Then thrown = Interlocked.Exchange(failure, Nothing)
         If thrown IsNot Nothing Then Throw New Exception(thrown.ToString(), thrown)
     End Sub
@@ -182,12 +204,17 @@ Friend NotInheritable Class UiSession
                     For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                         f.Dispose()
                     Next
+                    ' Default instances never shown are not open forms: disposed too, so that the
+                    ' next session gets new ones.
+                    Dim all As SYSAVEX.My.MyProject.MyForms = Forms
+                    For Each field As FieldInfo In all.GetType().GetFields().Where(Function(f) GetType(Form).IsAssignableFrom(f.FieldType))
+                        Dim f As Form = CType(field.GetValue(all), Form)
+                        If f IsNot Nothing Then f.Dispose()
+                    Next
                     SocketClose()
                 End Sub)
         Finally
-            closed = True
-            marshal.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
-            uiThread.Join(5000)
+            current = Nothing
             Environment.CurrentDirectory = oldFolder
             Try
                 Directory.Delete(Folder, True)

@@ -31,7 +31,7 @@ Public Class UpgradeTests
 
     <Fact>
     Public Sub MacQueryListsDevicesAndANewAddressAddsTheDevice()
-        Using ui As New UiSession(), gateway As New Gateway()
+        Using gateway As New Gateway(), ui As New UiSession()
             ui.Run(Sub() UiSession.Forms.frmMain.Show())
             gateway.ConnectClient(ui)
             OpenMacList(ui, 3)
@@ -58,7 +58,7 @@ Public Class UpgradeTests
 
     <Fact>
     Public Sub FirmwareGoesOutInAcknowledgedPacketsAfterTheBootloader()
-        Using ui As New UiSession(), gateway As New Gateway()
+        Using gateway As New Gateway(), ui As New UiSession()
             Dim firmware As String = Path.Combine(ui.Folder, "fw.bin")
             File.WriteAllBytes(firmware, Enumerable.Range(0, 2500).Select(Function(i) CByte(i Mod 251)).ToArray())
             File.WriteAllText(Path.Combine(ui.Folder, "fw.txt"), "not firmware")
