@@ -73,7 +73,7 @@ Partial Public Class FrmNet
 
                 frmMain.ToolStripStatusLabel4.Text = "连接成功"
                 frmMain.ToolStripStatusLabel4.BackColor = Color.Green
-                Me.Hide()
+                Me.DialogResult = DialogResult.OK
             Else
                 frmMain.ToolStripStatusLabel4.Text = "异常"
                 frmMain.ToolStripStatusLabel4.BackColor = Color.Red

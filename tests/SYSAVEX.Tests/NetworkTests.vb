@@ -16,25 +16,41 @@ Public Class NetworkTests
     Public Sub ClientModeConnectsSavesTheSettingsAndDisconnects()
         Using gateway As New Gateway(), ui As New UiSession()
             ui.Run(Sub() UiSession.Forms.frmMain.Show())
-            OpenNetDialog(ui, "客户端", "127.0.0.1", gateway.Port, Function(net) net.ButtonNet)
-            Assert.True(gateway.WaitLine("connected"))
-            Assert.Equal("连接成功", ui.Run(Function() UiSession.Forms.frmMain.ToolStripStatusLabel4.Text))
-            Assert.Equal({"127.0.0.1", CStr(gateway.Port), "客户端"}, ui.Query("select * from SaveIp").Single())
-
-            ' Opened again, the dialog shows the saved settings; 断开 closes the connection.
-            ui.Run(Sub() UiSession.Forms.FrmNet.Dispose())
+            ' As the toolbar button opens it: 连接 alone ends the modal dialog.
             ui.DoWhen(Function() UiSession.Forms.FrmNet.Visible,
                       Sub()
                           Dim net = UiSession.Forms.FrmNet
-                          Assert.Equal("127.0.0.1", net.TextBoxIP.Text)
-                          Assert.Equal(CStr(gateway.Port), net.TextBoxIPProt.Text)
-                          Assert.Equal("客户端", net.ComboBoxMode.Text)
+                          net.ComboBoxMode.SelectedItem = "客户端"
+                          net.TextBoxIP.Text = "127.0.0.1"
+                          net.TextBoxIPProt.Text = CStr(gateway.Port)
                           UiSession.Click(net.ButtonNet)
-                          net.Hide()
+                      End Sub)
+            ui.Run(Sub() UiSession.Click(UiSession.Forms.frmMain.ToolStripButtonNet))
+            Assert.True(gateway.WaitLine("connected"))
+            Assert.False(ui.Run(Function() UiSession.Forms.FrmNet.Visible))
+            Assert.True(ui.Run(Function() UiSession.Forms.frmMain.Enabled), "the main window takes no input after 连接")
+            Assert.Equal("连接成功", ui.Run(Function() UiSession.Forms.frmMain.ToolStripStatusLabel4.Text))
+            Assert.Equal({"127.0.0.1", CStr(gateway.Port), "客户端"}, ui.Query("select * from SaveIp").Single())
+
+            ' Opened again, the same dialog offers 断开, which closes the connection.
+            ui.DoWhen(Function() UiSession.Forms.FrmNet.Visible,
+                      Sub()
+                          Dim net = UiSession.Forms.FrmNet
+                          Assert.Equal("断开", net.ButtonNet.Text)
+                          UiSession.Click(net.ButtonNet)
+                          net.Close()
                       End Sub)
             ui.Run(Sub() UiSession.Click(UiSession.Forms.frmMain.ToolStripButtonNet))
             Assert.True(gateway.WaitLine("connection closed"))
             Assert.False(SocketConnectState)
+
+            ' A new dialog, as at the next start, shows the saved settings.
+            ui.Run(Sub() UiSession.Forms.FrmNet.Dispose())
+            Assert.Equal({"127.0.0.1", CStr(gateway.Port), "客户端"}, ui.Run(Function()
+                                                                                 Dim net = UiSession.Forms.FrmNet
+                                                                                 net.Show()
+                                                                                 Return {net.TextBoxIP.Text, net.TextBoxIPProt.Text, net.ComboBoxMode.Text}
+                                                                             End Function))
         End Using
     End Sub
 
