@@ -14,7 +14,7 @@ Public Class FrmAddDevice
             Exit Sub
         End If
         Dim DeviceNumber As Integer
-        DeviceNumber = frmMain.DeviceTypeToDeviceNumber(ComboBox1.Text, NumericUpDown1.Value, NumericUpDown2.Value)
+        DeviceNumber = frmMain.DeviceTypeToDeviceNumber(ComboBox1.Text, Val(NumericUpDown1.Text), Val(NumericUpDown2.Text))
 
         FrmSearch.DataGridView1.Rows.Clear()
         FrmSearch.DataGridView1.Rows.Add()

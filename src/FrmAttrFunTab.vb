@@ -11,12 +11,12 @@ Public Class FrmAttrFunTab
     End Sub
 
     Private Sub FunButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' The attribute goes to the form that opened the picker: 设备控制 (column 3) while it is
-        ' shown, otherwise 其他参数设置 (column 1).
-        If FrmDeviceControl.Visible Then
-            FrmDeviceControl.DataGridView1.CurrentRow.Cells(3).Value = sender.Text
-        Else
+        ' The attribute goes to the form that opened the picker, its owner: 其他参数设置 (column 1)
+        ' or 设备控制 (column 3).
+        If TypeOf Owner Is FrmOtherParaSet Then
             FrmOtherParaSet.DataGridView1.CurrentRow.Cells(1).Value = sender.Text
+        Else
+            FrmDeviceControl.DataGridView1.CurrentRow.Cells(3).Value = sender.Text
         End If
         Me.Close()
     End Sub

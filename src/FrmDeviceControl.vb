@@ -231,7 +231,7 @@ Public Class FrmDeviceControl
                 frmMain.Data_Send(7 + i)
             End If
         ElseIf e.ColumnIndex = 3 Then  '弹出设置属性
-            FrmAttrFunTab.Show()
+            FrmAttrFunTab.Show(Me)
         End If
     End Sub
 End Class

@@ -28,7 +28,7 @@ Public Class FrmLEDBG
         SerialPortSendBuffer(4) = 122
         SerialPortSendBuffer(5) = DevAddr
         SerialPortSendBuffer(6) = 1
-        SerialPortSendBuffer(7) = NumericUpDown1.Value
+        SerialPortSendBuffer(7) = Val(NumericUpDown1.Text)
         frmMain.Data_Send(8)
         MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
     End Sub

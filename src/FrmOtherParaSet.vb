@@ -376,7 +376,7 @@ Public Class FrmOtherParaSet
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         If e.ColumnIndex = 1 Then
             ' Only the button column opens the function picker.
-            FrmAttrFunTab.Show()
+            FrmAttrFunTab.Show(Me)
         End If
     End Sub
 End Class

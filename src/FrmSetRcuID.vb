@@ -20,7 +20,7 @@ Public Class FrmSetRcuID
         SerialPortSendBuffer(3) = 0
         SerialPortSendBuffer(4) = &HB2
         SerialPortSendBuffer(5) = 1
-        SerialPortSendBuffer(6) = NumericUpDown1.Value
+        SerialPortSendBuffer(6) = Val(NumericUpDown1.Text)
         frmMain.Data_Send(7)
         MsgBox("设置成功！", MsgBoxStyle.Information, "提示！")
     End Sub

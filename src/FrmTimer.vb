@@ -26,12 +26,12 @@ Public Class FrmTimer
 
     Private Sub ButtonAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAdd.Click
         ' The date is written the way TimerCFG case 8 reads it back: 年, 月 and 日 after the numbers.
-        DataGridViewWorkDay.Rows.Add(DataGridViewWorkDay.Rows.Count + 1, "", Now.Year & "年" & Now.Month & "月" & Now.Day & "日", NumericUpDownTab.Value)
+        DataGridViewWorkDay.Rows.Add(DataGridViewWorkDay.Rows.Count + 1, "", Now.Year & "年" & Now.Month & "月" & Now.Day & "日", Val(NumericUpDownTab.Text))
     End Sub
 
     Private Sub ButtonScene_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonScene.Click
         ' FrmTimerScene reads LabelID in its Load, which ShowDialog raises on every opening.
-        FrmTimerScene.LabelID.Text = NumericUpDownTab.Value
+        FrmTimerScene.LabelID.Text = Val(NumericUpDownTab.Text)
         FrmTimerScene.ShowDialog()
     End Sub
 

@@ -13,11 +13,11 @@ Public Class FrmUpdata
         If (OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
             Dim str As String
             str = OpenFileDialog1.FileName
-            TextBoxdir.Text = str
             If (System.IO.Path.GetExtension(str) <> ".bin" And System.IO.Path.GetExtension(str) <> ".BIN") Then
                 MsgBox("请选择.bin的下载文件！", MsgBoxStyle.Information, "提示！")
                 Exit Sub
             End If
+            TextBoxdir.Text = str
         End If
     End Sub
 

@@ -9,8 +9,9 @@ Public Class AddDeviceTests
                        Dim add = UiSession.Forms.FrmAddDevice
                        add.TextBox1.Text = "7"
                        add.ComboBox1.Text = "智能面板"
-                       add.NumericUpDown1.Value = 4
-                       add.NumericUpDown2.Value = 2
+                       ' Typed, not stepped: Mono's NumericUpDown keeps its old Value for typed text.
+                       add.NumericUpDown1.Text = "4"
+                       add.NumericUpDown2.Text = "2"
                        UiSession.Click(add.Button1)
                        Assert.Equal(1, main.DataGridView1.Rows.Count)
                        Assert.Equal("7 智能面板", main.TreeViewWGDev.Nodes(0).Text)

@@ -57,6 +57,8 @@ Public Class FunctionPickerTests
             SearchDevices(ui, gateway)
             ui.Run(Sub()
                        Dim para = UiSession.Forms.FrmOtherParaSet
+                       ' 设备控制 stays open: the pick still goes to the form that opened the picker.
+                       UiSession.Click(UiSession.Forms.frmMain.ToolStripButtonDeviceControl)
                        UiSession.Click(UiSession.Forms.frmMain.其他参数设置ToolStripMenuItem)
                        para.ComboBox2.Text = "5 秒"
                        para.ComboBox7.Text = "2 分"

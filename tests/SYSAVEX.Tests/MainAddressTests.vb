@@ -11,7 +11,7 @@ Public Class MainAddressTests
             Assert.True(gateway.WaitLine("B2 00 read main address"))
             Assert.True(ui.WaitFor(Function() UiSession.Forms.FrmSetRcuID.NumericUpDown1.Value = 1))
             ui.Run(Sub()
-                       UiSession.Forms.FrmSetRcuID.NumericUpDown1.Value = 9
+                       UiSession.Forms.FrmSetRcuID.NumericUpDown1.Text = "9"
                        UiSession.Click(UiSession.Forms.FrmSetRcuID.Button2)
                    End Sub)
             Assert.True(gateway.WaitLine("B2 01 set main address=9"))

@@ -11,7 +11,7 @@ Public Class PanelBacklightTests
                        Dim led = UiSession.Forms.FrmLEDBG
                        Assert.Equal({"3 智能面板", "5 智能面板"}, led.ComboBox1.Items.Cast(Of String)())
                        led.ComboBox1.SelectedIndex = 1
-                       led.NumericUpDown1.Value = 60
+                       led.NumericUpDown1.Text = "60"
                        UiSession.Click(led.Button1)
                    End Sub)
             Assert.True(gateway.WaitLine("7A addr=5 param=1 (backlight) value=60"))

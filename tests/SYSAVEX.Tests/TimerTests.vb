@@ -11,7 +11,7 @@ Public Class TimerTests
                        timer.DataGridViewDayTimerTab.Rows(0).Cells(1).Value = "8"
                        timer.DataGridViewDayTimerTab.Rows(0).Cells(2).Value = "30"
                        UiSession.Click(timer.ButtonSave)
-                       timer.NumericUpDownTab.Value = 2
+                       timer.NumericUpDownTab.Text = "2"
                    End Sub)
             ui.DoWhen(Function() UiSession.Forms.FrmTimerScene.Visible,
                       Sub()
@@ -37,7 +37,7 @@ Public Class TimerTests
                        Dim timer = UiSession.Forms.FrmTimer
                        Assert.Equal("8", timer.DataGridViewDayTimerTab.Rows(0).Cells(1).Value)
                        Assert.Equal("30", timer.DataGridViewDayTimerTab.Rows(0).Cells(2).Value)
-                       timer.NumericUpDownTab.Value = 2
+                       timer.NumericUpDownTab.Text = "2"
                    End Sub)
             ui.DoWhen(Function() UiSession.Forms.FrmTimerScene.Visible,
                       Sub()

@@ -70,6 +70,7 @@ Public Class UpgradeTests
 
             ChooseFile(ui, Path.Combine(ui.Folder, "fw.txt"))
             Assert.True(ui.WaitFor(Function() ui.Messages.Contains("请选择.bin的下载文件！")))
+            Assert.Equal("", ui.Run(Function() UiSession.Forms.FrmUpdata.TextBoxdir.Text))
             ChooseFile(ui, firmware)
             Assert.True(ui.WaitFor(Function() UiSession.Forms.FrmUpdata.TextBoxdir.Text = firmware))
 
