@@ -7,7 +7,7 @@ Public Class NetworkTests
                       net.TextBoxIP.Text = ip
                       net.TextBoxIPProt.Text = CStr(port)
                       UiSession.Click(press(net))
-                      If net.Visible Then net.Hide()
+                      If net.Visible Then net.Hide() ' Left open only when 连接 failed.
                   End Sub)
         ui.Run(Sub() UiSession.Click(UiSession.Forms.frmMain.ToolStripButtonNet))
     End Sub
@@ -17,15 +17,7 @@ Public Class NetworkTests
         Using gateway As New Gateway(), ui As New UiSession()
             ui.Run(Sub() UiSession.Forms.frmMain.Show())
             ' As the toolbar button opens it: 连接 alone ends the modal dialog.
-            ui.DoWhen(Function() UiSession.Forms.FrmNet.Visible,
-                      Sub()
-                          Dim net = UiSession.Forms.FrmNet
-                          net.ComboBoxMode.SelectedItem = "客户端"
-                          net.TextBoxIP.Text = "127.0.0.1"
-                          net.TextBoxIPProt.Text = CStr(gateway.Port)
-                          UiSession.Click(net.ButtonNet)
-                      End Sub)
-            ui.Run(Sub() UiSession.Click(UiSession.Forms.frmMain.ToolStripButtonNet))
+            OpenNetDialog(ui, "客户端", "127.0.0.1", gateway.Port, Function(net) net.ButtonNet)
             Assert.True(gateway.WaitLine("connected"))
             Assert.False(ui.Run(Function() UiSession.Forms.FrmNet.Visible))
             Assert.True(ui.Run(Function() UiSession.Forms.frmMain.Enabled), "the main window takes no input after 连接")
