@@ -96,8 +96,9 @@ Public Class FrmDeviceControl
 
         ' Each circuit is a byte pair from byte 4: a mode byte, then a value byte. Byte 1 is the
         ' length, so 10 gives i = 0 to 2, which is three pairs in bytes 4 to 9. Row i is the i-th
-        ' circuit in ascending 回路号 order, as the grid was loaded.
-        For i = 0 To (pBuf(0, 1) - 6) \ 2
+        ' circuit in ascending 回路号 order, as the grid was loaded. Pairs beyond the grid's rows
+        ' are not shown.
+        For i = 0 To Math.Min((pBuf(0, 1) - 6) \ 2, DataGridView1.Rows.Count - 1)
             If pBuf(0, i * 2 + 4) = 0 Then
                 If pBuf(0, i * 2 + 5) = 0 Then
                     DataGridView1.Rows(i).Cells(1).Value = "已关闭"
@@ -128,15 +129,18 @@ Public Class FrmDeviceControl
 
 
         frmMain.sqlConnection.Open()  '连接数据 
-        For i = 0 To DataGridView1.Rows.Count - 1
-            strSql = "UPDATE CurcuitName set 回路名称= ?,回路属性=? where DeviceID= " & DeviceID & " AND 回路号=" & Val(DataGridView1.Rows(i).Cells(0).Value) & ""
-            frmMain.SqlCommand = New OleDbCommand(strSql, frmMain.sqlConnection)  '对数据库进行操作的时候，要将命令送到数据库，这条命令就是sqlcommand命令
-            ' Concatenating with "" turns an empty cell into an empty string.
-            frmMain.SqlCommand.Parameters.AddWithValue("?", "" & DataGridView1.Rows(i).Cells(2).Value)
-            frmMain.SqlCommand.Parameters.AddWithValue("?", "" & DataGridView1.Rows(i).Cells(3).Value)
-            frmMain.SqlCommand.ExecuteNonQuery()
-        Next
-        frmMain.sqlConnection.Close()  '关闭数据库
+        Try
+            For i = 0 To DataGridView1.Rows.Count - 1
+                strSql = "UPDATE CurcuitName set 回路名称= ?,回路属性=? where DeviceID= " & DeviceID & " AND 回路号=" & Val(DataGridView1.Rows(i).Cells(0).Value) & ""
+                frmMain.SqlCommand = New OleDbCommand(strSql, frmMain.sqlConnection)  '对数据库进行操作的时候，要将命令送到数据库，这条命令就是sqlcommand命令
+                ' Concatenating with "" turns an empty cell into an empty string.
+                frmMain.SqlCommand.Parameters.AddWithValue("?", "" & DataGridView1.Rows(i).Cells(2).Value)
+                frmMain.SqlCommand.Parameters.AddWithValue("?", "" & DataGridView1.Rows(i).Cells(3).Value)
+                frmMain.SqlCommand.ExecuteNonQuery()
+            Next
+        Finally
+            frmMain.sqlConnection.Close()  '关闭数据库
+        End Try
 
 
         '检查回路名称是否与设备回路名称是一致的，不一致则更新
@@ -157,7 +161,7 @@ Public Class FrmDeviceControl
                         k = InStr(TempText5, "#")
                         ' The circuit name is the text after '#', and only that part is replaced.
                         TempText4 = Mid(TempText, k + 1, Len(TempText) - k)
-                        frmMain.TreeViewWGDev.Nodes(i).Nodes(DevIndex).Text = Replace(TempText, TempText4, DataGridView1.Rows(DevIndex).Cells(2).Value)  '管理模式下改变后的回路名称
+                        frmMain.TreeViewWGDev.Nodes(i).Nodes(DevIndex).Text = Mid(TempText, 1, k) & DataGridView1.Rows(DevIndex).Cells(2).Value  '管理模式下改变后的回路名称
                     Next
                 Else
                     ' The database is already saved, and the two lists below are still updated.

@@ -90,6 +90,8 @@ Public Class FrmDeviceMacTestSet
             Exit Sub
         End If
 
+        ' With no device listed there is no row to save.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         flg = 2
 
         '先判断地址是否重复，重复的话是否覆盖当前地址
@@ -108,7 +110,7 @@ Public Class FrmDeviceMacTestSet
                         ' name.
                         s = "Update DeviceList Set 备注=? where 设备地址 = " & Val(DataGridView1.CurrentRow.Cells(2).Value)
                         frmMain.SqlCommand = New OleDbCommand(s, frmMain.sqlConnection)
-                        frmMain.SqlCommand.Parameters.AddWithValue("@remark", DataGridView1.CurrentRow.Cells(8).Value.ToString)
+                        frmMain.SqlCommand.Parameters.AddWithValue("@remark", "" & DataGridView1.CurrentRow.Cells(8).Value)
                         frmMain.SqlCommand.ExecuteNonQuery()
                         frmMain.sqlConnection.Close()
                         Exit For
@@ -139,7 +141,7 @@ Public Class FrmDeviceMacTestSet
                             frmMain.sqlConnection.Open()
                             s = "Update DeviceList Set 备注=? where 设备地址 = " & Val(DataGridView1.CurrentRow.Cells(2).Value)
                             frmMain.SqlCommand = New OleDbCommand(s, frmMain.sqlConnection)
-                            frmMain.SqlCommand.Parameters.AddWithValue("@remark", DataGridView1.CurrentRow.Cells(8).Value.ToString)
+                            frmMain.SqlCommand.Parameters.AddWithValue("@remark", "" & DataGridView1.CurrentRow.Cells(8).Value)
                             frmMain.SqlCommand.ExecuteNonQuery()
                             frmMain.sqlConnection.Close()
                             Exit For
@@ -168,7 +170,7 @@ Public Class FrmDeviceMacTestSet
                         frmMain.sqlConnection.Open()
                         s = "Update DeviceList Set 备注=? where 设备地址 = " & Val(DataGridView1.CurrentRow.Cells(2).Value)
                         frmMain.SqlCommand = New OleDbCommand(s, frmMain.sqlConnection)
-                        frmMain.SqlCommand.Parameters.AddWithValue("@remark", DataGridView1.CurrentRow.Cells(8).Value.ToString)
+                        frmMain.SqlCommand.Parameters.AddWithValue("@remark", "" & DataGridView1.CurrentRow.Cells(8).Value)
                         frmMain.SqlCommand.ExecuteNonQuery()
                         frmMain.sqlConnection.Close()
                         Exit For

@@ -177,6 +177,7 @@ Public Class FrmDeviceSet
             ' ", which converts to 12.
             Address = Mid(Name, 1, jj)          '获取设备地址
             DataGridView1.Rows.Clear()
+            _DeviceID = 0
             For jj = 0 To frmMain.DataGridView1.Rows.Count - 1 Step 1
                 If Address = Val(frmMain.DataGridView1.Rows(jj).Cells(1).Value) Then
                     DeviceName = ""
@@ -192,7 +193,7 @@ Public Class FrmDeviceSet
                     Dim SearchField As String   '查询的字段
                     Dim DeviceID As Long        '设备ID
 
-                    ' If no DeviceList row has this address, _DeviceID keeps its earlier value.
+                    ' If no DeviceList row has this address, _DeviceID stays 0.
                     frmMain.sqlConnection.Open()  '打开数据库连接
                     SearchField = "select * from DeviceList where 设备地址 = " & Address2
                     frmMain.SqlCommand = New OleDb.OleDbCommand(SearchField, frmMain.sqlConnection)
@@ -400,7 +401,7 @@ Public Class FrmDeviceSet
                             For i = 1 To (DeleteCount - 1) Step 1
                                 DataGridView3.Rows.RemoveAt(DeleteNum(DeleteCount - i))
                             Next
-                        Else
+                        ElseIf DeleteCount = 1 Then
                             DataGridView3.Rows(DeleteNum(0)).Cells(3).Value = "空"
                             DataGridView3.Rows(DeleteNum(0)).Cells(4).Value = 0   '区域号
                             DataGridView3.Rows(DeleteNum(0)).Cells(5).Value = 0   '场景号
@@ -473,6 +474,8 @@ Public Class FrmDeviceSet
                                 DeleteCount = DeleteCount + 1
                             End If
                         Next
+                        ' The key's rows are listed once, however many scenes are unticked.
+                        Exit For
                     End If
                 Next
             End If
@@ -640,7 +643,7 @@ Public Class FrmDeviceSet
         End Select
         If Result = 300 Then
             str1 = Mid(Trim(str), 1, 1)  '获取名称
-            num = Mid(Trim(str), 2, Len(Trim(str)) - 1)
+            num = Val(Mid(Trim(str), 2, Len(Trim(str)) - 1))
             ' Light names fill the gap between 48 and 239: 灯0 gives 49 and 灯189 gives 238.
             If str1 = "灯" And num <= 189 Then
                 Result = num + 49
@@ -717,6 +720,8 @@ Public Class FrmDeviceSet
 
         If RadioButton2.Checked = True Then
             If _DeviceID = 0 Then
+                frmMain.ToolStripProgressBar1.Visible = False
+                ProgressBar1.Visible = False
                 Exit Sub
             End If
             ' Address mode deletes only this device's rows. All-devices mode empties the whole

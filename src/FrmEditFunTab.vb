@@ -31,21 +31,24 @@ Public Class FrmEditFunTab
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         frmMain.sqlConnection.Open()
-        Dim strSql As String
-        ' The table is emptied and refilled, so the order of its rows is the grid order that later
-        ' reads rely on.
-        strSql = "DELETE * FROM FunEditTab "
-        frmMain.SqlCommand = New OleDbCommand(strSql, frmMain.sqlConnection)
-        frmMain.SqlCommand.ExecuteNonQuery()
-        Dim i As Short
-        ' Only rows 0 to 159 are saved; later rows keep their built-in FunTab names.
-        For i = 0 To 159
-            strSql = "INSERT INTO FunEditTab (新属性) values (?)"
+        Try
+            Dim strSql As String
+            ' The table is emptied and refilled, so the order of its rows is the grid order that later
+            ' reads rely on.
+            strSql = "DELETE * FROM FunEditTab "
             frmMain.SqlCommand = New OleDbCommand(strSql, frmMain.sqlConnection)
-            frmMain.SqlCommand.Parameters.AddWithValue("@p1", DataGridView1.Rows(i).Cells(2).Value.ToString)
             frmMain.SqlCommand.ExecuteNonQuery()
-        Next i
-        frmMain.sqlConnection.Close()
+            Dim i As Short
+            ' Only rows 0 to 159 are saved; later rows keep their built-in FunTab names.
+            For i = 0 To 159
+                strSql = "INSERT INTO FunEditTab (新属性) values (?)"
+                frmMain.SqlCommand = New OleDbCommand(strSql, frmMain.sqlConnection)
+                frmMain.SqlCommand.Parameters.AddWithValue("@p1", "" & DataGridView1.Rows(i).Cells(2).Value)
+                frmMain.SqlCommand.ExecuteNonQuery()
+            Next i
+        Finally
+            frmMain.sqlConnection.Close()
+        End Try
         LoadFunData()
         MsgBox("保存成功！", 64, "提示！")
     End Sub
@@ -54,7 +57,7 @@ Public Class FrmEditFunTab
         Dim i As Short
         Dim strSql As String
         DataGridView1.Rows.Clear()
-        For i = 0 To 220
+        For i = 0 To 221
             DataGridView1.Rows.Add()
             DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(0).Value = DataGridView1.Rows.Count
             DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(1).Value = frmMain.FunData(i)

@@ -7,9 +7,10 @@ Imports System.Text
 Partial Public Class FrmNet
     ''' <summary>
     ''' Holds every accepted client socket. ServerSocketSend writes to each one, and ReadCallback
-    ''' removes one once its peer closes.
+    ''' removes one once its peer closes. Socket threads change it while the UI thread sends, so
+    ''' it is synchronized and enumerated under its lock.
     ''' </summary>
-    Public m_aryClients As New ArrayList
+    Public m_aryClients As ArrayList = ArrayList.Synchronized(New ArrayList)
     Public mServer As Socket             '定义服务器
 
     Public Class StateObject
@@ -21,6 +22,8 @@ Partial Public Class FrmNet
         ''' </summary>
         Public buffer(BufferSize) As Byte
         Public sb As New StringBuilder
+        ''' <summary>The client's address as listed, kept because a reset socket no longer gives it.</summary>
+        Public RemoteName As String
     End Class
 
 
@@ -152,11 +155,12 @@ Partial Public Class FrmNet
             ButtonServer.Text = "断开"
 
 
-            Dim mServerPort As Integer = Int32.Parse(TextBoxIPProt.Text)
+            Dim mServerPort As Integer
 
-            ' If the lookup throws, mHostAddresses stays Nothing and the check below ends the
-            ' attempt.
+            ' If the port or the lookup throws, mHostAddresses stays Nothing and the check below
+            ' ends the attempt.
             Try
+                mServerPort = Int32.Parse(TextBoxIPProt.Text)
                 Dim mHostName As String = System.Net.Dns.GetHostName
                 Dim mIPHostEntry As IPHostEntry = System.Net.Dns.GetHostByName(mHostName)
                 mHostAddresses = mIPHostEntry.AddressList
@@ -192,6 +196,13 @@ Partial Public Class FrmNet
             frmMain.ToolStripStatusLabel4.BackColor = Color.Red
 
             SocketConnectState = False
+            ' Shutting a client down ends its pending receive with 0 bytes, so ReadCallback
+            ' removes it from the list and the grid and closes it.
+            SyncLock m_aryClients.SyncRoot
+                For Each s As Socket In m_aryClients
+                    s.Shutdown(SocketShutdown.Both)
+                Next
+            End SyncLock
             ' Closing completes the pending BeginAccept. EndAccept then throws in OnAccepted,
             ' where the catch ends the accept loop.
             mServer.Close()
@@ -212,6 +223,7 @@ Partial Public Class FrmNet
             Dim state As New StateObject                                               '状态对象
             AddClientToListBox(xClient.RemoteEndPoint.ToString)                        '输出主机地址
             state.workSocket = xClient                                                 '异步客户端端（xClient）
+            state.RemoteName = xClient.RemoteEndPoint.ToString
 
             mServer.BeginAccept(AddressOf OnAccepted, mServer)
             ' The receive length of 256 matches StateObject.BufferSize.
@@ -227,11 +239,14 @@ Partial Public Class FrmNet
         Dim s As Socket = state.workSocket
         Dim AsynCount As Integer
 
-        ' Zero bytes means the peer has closed its side.
-        AsynCount = s.EndReceive(ar)
+        ' Zero bytes means the peer has closed its side; a reset is taken the same way.
+        Try
+            AsynCount = s.EndReceive(ar)
+        Catch ex As SocketException
+            AsynCount = 0
+        End Try
         If AsynCount = 0 Then
-            ' RemoteEndPoint is read before Close, because a closed socket no longer gives it.
-            DeleteClientFromListBox(s.RemoteEndPoint.ToString)
+            DeleteClientFromListBox(state.RemoteName)
             m_aryClients.Remove(s)
             s.Close()
             Exit Sub
@@ -298,8 +313,10 @@ Partial Public Class FrmNet
     ''' </summary>
     Public Sub ServerSocketSend(ByVal NetDataCmd() As Byte, ByVal len As Integer)
         Dim s As Socket
-        For Each s In m_aryClients
-            s.Send(NetDataCmd, len + 1, 0)
-        Next
+        SyncLock m_aryClients.SyncRoot
+            For Each s In m_aryClients
+                s.Send(NetDataCmd, len + 1, 0)
+            Next
+        End SyncLock
     End Sub
 End Class

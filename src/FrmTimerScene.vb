@@ -110,7 +110,6 @@ Public Class FrmTimerScene
                             DataGridView2.Rows(j).Cells(0).Value = True
                         End If
                     Next
-                    Exit For
                 End If
             Next
 
@@ -133,18 +132,20 @@ Public Class FrmTimerScene
         ButtonDel_Click(sender, e)
         For i As Short = 0 To DataGridView2.Rows.Count - 1
             If DataGridView2.Rows(i).Cells(0).Value = True Then
+                Dim Linked As Boolean = False
                 For j As Short = 0 To DataGridViewTimeControlScene.Rows.Count - 1
-                    ' A link that already has the same hour, minute, function, area and scene ends
-                    ' the whole import with a message, so no later checked scenes are added.
+                    ' A checked scene that already has a link with the same hour, minute, function,
+                    ' area and scene keeps it and is not added again.
                     If ((((DataGridViewTimeScene.CurrentRow.Cells(1).Value = DataGridViewTimeControlScene.Rows(j).Cells(1).Value) And _
                         (DataGridViewTimeScene.CurrentRow.Cells(2).Value = DataGridViewTimeControlScene.Rows(j).Cells(2).Value)) And _
                         (DataGridViewTimeScene.CurrentRow.Cells(3).Value = DataGridViewTimeControlScene.Rows(j).Cells(3).Value)) And _
                         DataGridViewTimeControlScene.Rows(j).Cells(4).Value = DataGridView2.Rows(i).Cells(1).Value) And _
                         DataGridViewTimeControlScene.Rows(j).Cells(5).Value = DataGridView2.Rows(i).Cells(2).Value Then
-                        MsgBox("功能重复！", MsgBoxStyle.Information, "提示！")
-                        Exit Sub
+                        Linked = True
+                        Exit For
                     End If
                 Next
+                If Linked Then Continue For
                 DataGridViewTimeControlScene.Rows.Add()
                 DataGridViewTimeControlScene.Rows(DataGridViewTimeControlScene.Rows.Count - 1).Cells(0).Value = DataGridViewTimeControlScene.Rows.Count
                 DataGridViewTimeControlScene.Rows(DataGridViewTimeControlScene.Rows.Count - 1).Cells(1).Value = DataGridViewTimeScene.CurrentRow.Cells(1).Value
@@ -216,8 +217,16 @@ Public Class FrmTimerScene
         SqlStr = "DELETE * FROM TimerSecenFunction where 时刻表号 = " & Val(LabelID.Text)
         frmMain.SqlCommand = New OleDb.OleDbCommand(SqlStr, frmMain.sqlConnection)
         frmMain.SqlCommand.ExecuteNonQuery()
+        ' One record is written per slot, in grid order, which is the order Load reads them back.
+        For i As Short = 0 To DataGridViewTimeScene.Rows.Count - 1
+            SqlStr = "INSERT INTO TimerSecenFunction (时刻表号,场景功能) values (" & Val(LabelID.Text) & ",?)"
+            frmMain.SqlCommand = New OleDb.OleDbCommand(SqlStr, frmMain.sqlConnection)
+            frmMain.SqlCommand.Parameters.AddWithValue("?", "" & DataGridViewTimeScene.Rows(i).Cells(3).Value)
+            frmMain.SqlCommand.ExecuteNonQuery()
+        Next
+
         Dim key As Short
-        ' With no links, only the deletes run. Slot functions are not reinserted on this path.
+        ' With no links, only the slot functions are written.
         If DataGridViewTimeControlScene.Rows.Count = 0 Then
             frmMain.sqlConnection.Close()
             MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
@@ -240,14 +249,6 @@ Public Class FrmTimerScene
             ' OleDb binds "?" placeholders by position. Appending "" turns an empty cell into an
             ' empty string.
             frmMain.SqlCommand.Parameters.AddWithValue("?", sceneKey & "")
-            frmMain.SqlCommand.ExecuteNonQuery()
-        Next
-
-        ' One record is written per slot, in grid order, which is the order Load reads them back.
-        For i As Short = 0 To DataGridViewTimeScene.Rows.Count - 1
-            SqlStr = "INSERT INTO TimerSecenFunction (时刻表号,场景功能) values (" & Val(LabelID.Text) & ",?)"
-            frmMain.SqlCommand = New OleDb.OleDbCommand(SqlStr, frmMain.sqlConnection)
-            frmMain.SqlCommand.Parameters.AddWithValue("?", "" & DataGridViewTimeScene.Rows(i).Cells(3).Value)
             frmMain.SqlCommand.ExecuteNonQuery()
         Next
 

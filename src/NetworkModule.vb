@@ -63,6 +63,7 @@ Module NetworkModule
             SocketConnectState = True
         Catch ex As Exception
             MessageBox.Show("无法和远程主机端口建立连接！", "错误提示！")
+            If Sockets IsNot Nothing Then Sockets.Close()
             SocketConnectState = False
         End Try
     End Sub

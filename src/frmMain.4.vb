@@ -142,7 +142,7 @@ Partial Public Class frmMain
                                     TreeViewWGDev.Nodes.Item(CurcuitIndex).Nodes.Add("回路号:" & (j + 1) & " 区域:" & AreaName & "#" & CurcuitNameReader(3).ToString())
                                     ' Green marks an assigned circuit, and the selection and clear
                                     ' handlers use the colour as that flag.
-                                    TreeViewWGDev.Nodes.Item(CurcuitIndex).Nodes.Item(j).ForeColor = Color.Green
+                                    TreeViewWGDev.Nodes.Item(CurcuitIndex).Nodes.Item(TreeViewWGDev.Nodes.Item(CurcuitIndex).Nodes.Count - 1).ForeColor = Color.Green
                                     ' DataGridViewDevCur lists only assigned circuits.
                                     ' ButtonSaveArea sends nothing when it is empty.
                                     DataGridViewDevCur.Rows.Add()
@@ -428,6 +428,8 @@ Partial Public Class frmMain
             ' The address is the text before the first space of the device node.
             DeviceNo = Mid(DeviceItem2, 1, DevicePos)
 
+            ' Circuits without a node are stored as unassigned.
+            ReDim DevID(0 To 48)
             For j = 0 To (TreeViewWGDev.Nodes(i).Nodes.Count - 1)
 
                 CircuitItem = TreeViewWGDev.Nodes(i).Nodes(j).Text
@@ -436,12 +438,14 @@ Partial Public Class frmMain
                 DevicePos = InStr(Trim(CircuitItem), ":")
                 DeviceItemPos = InStr(Trim(CircuitItem), "#")
                 DeviceCircuitNo = Mid(CircuitAreaNo, InStr(Trim(CircuitItem), "域") + 2, DeviceItemPos - InStr(Trim(CircuitItem), "域") - 2)
+                ' The slot is the circuit number after "回路号:", not the node's position.
+                k = Val(Mid(CircuitAreaNo, DevicePos + 1)) - 1
                 ' Area 0 means unassigned and is stored as an empty string, which LoadDeviceList
                 ' reads back as area 0. A non-numeric area text makes this comparison throw.
                 If DeviceCircuitNo = 0 Then
-                    DevID(j) = ""
+                    DevID(k) = ""
                 Else
-                    DevID(j) = (DeviceCircuitNo)
+                    DevID(k) = (DeviceCircuitNo)
                 End If
             Next
 

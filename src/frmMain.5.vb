@@ -5,6 +5,8 @@ Partial Public Class frmMain
   Inherits System.Windows.Forms.Form
 
 #Region "定义公用变量"
+  ''' <summary>The scene row whose circuits DataGridViewControlCur shows; -1 for none.</summary>
+  Private SceneIndexShown As Int16 = -1
 #End Region
 
 #Region "定义窗体控件"
@@ -56,6 +58,7 @@ Partial Public Class frmMain
           ' 第三步，查询选中该区域的第一个场景对应的设备
           '  防止选中没有场景的空区域
           If DataGridViewScene.CurrentRow Is Nothing Then
+            SceneIndexShown = -1
             DataGridViewControlCur.Rows.Clear()
           Else
             DataGridViewSceneClick(DataGridViewScene.CurrentRow.Index)
@@ -70,7 +73,7 @@ Partial Public Class frmMain
 
   Private Sub DataGridViewScene_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridViewScene.MouseClick
     '根据场景刷新设备界面
-    Static curIndex As Int16 = -1
+    Dim curIndex As Int16 = SceneIndexShown
     ' 点击同一行不用再查询画面情况
     If curIndex <> DataGridViewScene.CurrentRow.Index Then
       curIndex = DataGridViewScene.CurrentRow.Index
@@ -86,9 +89,9 @@ Partial Public Class frmMain
   ''' Down sets 3 and loads 4.
   ''' </summary>
   Private Sub DataGridViewScene_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridViewScene.KeyDown
-    ' This keeps the row the key was pressed on, not the row that ends up selected. It is separate
-    ' from the mouse handler's static, so a mouse click does not reset it.
-    Static CurIndex As Int16 = -1
+    ' The row the key was pressed on, not the row that ends up selected. The target row is
+    ' loaded on every key.
+    Dim CurIndex As Int16 = -1
     Select Case e.KeyCode
       Case Keys.Enter
         If CurIndex <> DataGridViewScene.CurrentRow.Index Then
@@ -125,6 +128,7 @@ Partial Public Class frmMain
   ''' current area is listed as uncontrolled, then any stored brightness overwrites that.
   ''' </summary>
   Private Sub DataGridViewSceneClick(ByVal index As Int32)
+    SceneIndexShown = index
     DataGridViewControlCur.Rows.Clear()
     ' 第一步.读取选中的回路
     Dim AreaNo As Int16
@@ -226,87 +230,91 @@ Partial Public Class frmMain
     ' 读取区域ID
     '++++++++++++++更新场景列表（中的场景名称+++++++++++++++++++++++++++++++++
     sqlConnection.Open()
-    Dim AreaNo As Int16
-    Dim AreaID As Int64
-    AreaNo = DataGridViewSceneArea.CurrentRow.Cells(0).Value
-    Dim sqlstr As String
-    sqlstr = "select * from Area where 区域号 = " & AreaNo
-    SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
-    DataReader = SqlCommand.ExecuteReader
-    If DataReader.Read Then
-      AreaID = DataReader(0)
-      '更新所有场景名称、场景示意图
-      Dim SceneName As String
-      For index2 As Int16 = 0 To DataGridViewScene.Rows.Count - 1
-        SceneName = DataGridViewScene.Rows(index2).Cells(3).Value
-        sqlstr = "Update Scene Set 场景名称= ? WHERE 场景号 = " & Val(DataGridViewScene.Rows(index2).Cells(2).Value) & " And AreaID=" & AreaID
-        SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
-        ' An empty name cell is written as an empty string instead of Nothing.
-        SqlCommand.Parameters.AddWithValue("?", If(SceneName, ""))
-        SqlCommand.ExecuteNonQuery()
-      Next
-    End If
-    '查询场景ID
-    Dim SceneNo As Int16
-    Dim SceneID As Int64
-    ' Circuit brightness is saved only for the selected scene. Scene names are saved for every row
-    ' above.
-    SceneNo = DataGridViewScene.CurrentRow.Cells(2).Value
-    sqlstr = "select * from Scene where AreaID = " & AreaID & " AND 场景号=" & SceneNo
-    SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
-    DataReader = SqlCommand.ExecuteReader
-    If DataReader.Read() Then
-      ' 读取场景ID
-      SceneID = DataReader(0)
-    End If
-
-    Dim DeviceAddress As Int16
-    Dim DeviceCurcuit As Int16
-    Dim DeviceID As Int64
-    Dim SliderLum As String
-    For index2 As Integer = 0 To DataGridViewControlCur.Rows.Count - 1
-      ' 读取设备地址
-      DeviceAddress = DataGridViewControlCur.Rows(index2).Cells(1).Value
-      '读取回路号
-      DeviceCurcuit = DataGridViewControlCur.Rows(index2).Cells(4).Value
-      ' 查询设备ID
-      sqlstr = "select * from DeviceList where 设备地址 = " & DeviceAddress
+    Try
+      Dim AreaNo As Int16
+      Dim AreaID As Int64
+      AreaNo = DataGridViewSceneArea.CurrentRow.Cells(0).Value
+      Dim sqlstr As String
+      sqlstr = "select * from Area where 区域号 = " & AreaNo
+      SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
+      DataReader = SqlCommand.ExecuteReader
+      If DataReader.Read Then
+        AreaID = DataReader(0)
+        '更新所有场景名称、场景示意图
+        Dim SceneName As String
+        For index2 As Int16 = 0 To DataGridViewScene.Rows.Count - 1
+          SceneName = DataGridViewScene.Rows(index2).Cells(3).Value
+          sqlstr = "Update Scene Set 场景名称= ? WHERE 场景号 = " & Val(DataGridViewScene.Rows(index2).Cells(2).Value) & " And AreaID=" & AreaID
+          SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
+          ' An empty name cell is written as an empty string instead of Nothing.
+          SqlCommand.Parameters.AddWithValue("?", If(SceneName, ""))
+          SqlCommand.ExecuteNonQuery()
+        Next
+      End If
+      '查询场景ID
+      Dim SceneNo As Int16
+      Dim SceneID As Int64
+      ' Circuit brightness is saved only for the selected scene. Scene names are saved for every row
+      ' above.
+      ' An area without scenes has no current scene row, and its circuit grid is empty.
+      If DataGridViewScene.CurrentRow IsNot Nothing Then SceneNo = DataGridViewScene.CurrentRow.Cells(2).Value
+      sqlstr = "select * from Scene where AreaID = " & AreaID & " AND 场景号=" & SceneNo
       SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
       DataReader = SqlCommand.ExecuteReader
       If DataReader.Read() Then
-        ' 读取设备ID
-        DeviceID = DataReader(0)
-        ' 根据区域信息跟场景号 查询场景回路GridView的信息
-        sqlstr = "select * from SceneCurcuit where DeviceID = " & DeviceID & " AND SceneID=" & SceneID & " AND 回路号=" & DeviceCurcuit
+        ' 读取场景ID
+        SceneID = DataReader(0)
+      End If
+
+      Dim DeviceAddress As Int16
+      Dim DeviceCurcuit As Int16
+      Dim DeviceID As Int64
+      Dim SliderLum As String
+      For index2 As Integer = 0 To DataGridViewControlCur.Rows.Count - 1
+        ' 读取设备地址
+        DeviceAddress = DataGridViewControlCur.Rows(index2).Cells(1).Value
+        '读取回路号
+        DeviceCurcuit = DataGridViewControlCur.Rows(index2).Cells(4).Value
+        ' 查询设备ID
+        sqlstr = "select * from DeviceList where 设备地址 = " & DeviceAddress
         SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
         DataReader = SqlCommand.ExecuteReader
-        ' The cell text is stored as is: "不受控", "0", "100" or whatever the cell holds.
-        SliderLum = DataGridViewControlCur.Rows(index2).Cells(2).Value.ToString
-        ' Each device, scene and circuit keeps one row, which is updated if it exists and inserted
-        ' otherwise.
         If DataReader.Read() Then
-          ' 读取到则更新数据
-          sqlstr = "Update SceneCurcuit Set 亮度值= ? WHERE DeviceID = " & DeviceID & " AND SceneID=" & SceneID & " AND 回路号=" & DeviceCurcuit
+          ' 读取设备ID
+          DeviceID = DataReader(0)
+          ' 根据区域信息跟场景号 查询场景回路GridView的信息
+          sqlstr = "select * from SceneCurcuit where DeviceID = " & DeviceID & " AND SceneID=" & SceneID & " AND 回路号=" & DeviceCurcuit
           SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
-          SqlCommand.Parameters.AddWithValue("?", SliderLum)
-          SqlCommand.ExecuteNonQuery()
+          DataReader = SqlCommand.ExecuteReader
+          ' The cell text is stored as is: "不受控", "0", "100" or whatever the cell holds.
+          SliderLum = DataGridViewControlCur.Rows(index2).Cells(2).Value.ToString
+          ' Each device, scene and circuit keeps one row, which is updated if it exists and inserted
+          ' otherwise.
+          If DataReader.Read() Then
+            ' 读取到则更新数据
+            sqlstr = "Update SceneCurcuit Set 亮度值= ? WHERE DeviceID = " & DeviceID & " AND SceneID=" & SceneID & " AND 回路号=" & DeviceCurcuit
+            SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
+            SqlCommand.Parameters.AddWithValue("?", SliderLum)
+            SqlCommand.ExecuteNonQuery()
 
-        Else
-          '添加数据
-          sqlstr = "INSERT INTO SceneCurcuit (DeviceID,SceneID,回路号,亮度值) values (" & DeviceID & "," & SceneID & "," & DeviceCurcuit & ",?)"
-          SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
-          SqlCommand.Parameters.AddWithValue("?", SliderLum)
-          SqlCommand.ExecuteNonQuery()
+          Else
+            '添加数据
+            sqlstr = "INSERT INTO SceneCurcuit (DeviceID,SceneID,回路号,亮度值) values (" & DeviceID & "," & SceneID & "," & DeviceCurcuit & ",?)"
+            SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
+            SqlCommand.Parameters.AddWithValue("?", SliderLum)
+            SqlCommand.ExecuteNonQuery()
+          End If
         End If
-      End If
-    Next
+      Next
 
-    sqlConnection.Close()
+    Finally
+      sqlConnection.Close()
+    End Try
 
     If DataGridViewControlCur.Rows.Count > 0 Then
       ' The database rows are already written by this point, so this check only blocks the serial
       ' transfer.
-      If DataGridViewControlCur.Rows.Count > 127 Then
+      If DataGridViewControlCur.Rows.Count > 128 Then
         ToolStripProgressBar1.Visible = False
         MsgBox("最多支持128个回路！", MsgBoxStyle.Information, "提示！")
       Else

@@ -18,13 +18,23 @@ Partial Public Class frmMain
         Static DeviceRow As Short
         Static x As Short
         Static Second As Short
+        Static i As Short = 0                   '判断当前配置到第几个
+        Static ii As Integer = 255              '通道号记数器
+        Static AA As Short = 0
 
-        ' On disconnect the timer stops, but the Static row counters are not reset. They are local
-        ' to this method, so a save started after reconnecting continues from the row where this
-        ' one stopped.
+        ' On disconnect the timer stops and the Static counters are reset, so a save started after
+        ' reconnecting begins again at its first row.
         If Not SocketConnectState Then                  '网口是否连接
             TimerCFG.Interval = FranmeTime
             TimerCFG.Enabled = False
+            ChannelType = 0
+            Cmd = 0
+            DeviceRow = 0
+            x = 0
+            Second = 0
+            i = 0
+            ii = 255
+            AA = 0
             ToolStripProgressBar1.Visible = False
             ToolStripProgressBar1.Value = 0
             MsgBox("网络端口断开，请重新连接！", MsgBoxStyle.Information, "提示！")
@@ -32,8 +42,6 @@ Partial Public Class frmMain
         End If
         Select Case SerialPortSendDataType
             Case 2                                      '保存设备
-                Static i As Short = 0                   '判断当前配置到第几个
-                Static ii As Integer = 255              '通道号记数器
 
                 ' Progress counts rows already sent and is computed before row x goes out. With 4
                 ' rows it shows 0, 25, 50, 75, then 100 on the tick that finds no row left, which
@@ -368,7 +376,6 @@ Partial Public Class frmMain
                 End If
 
             Case 4
-                Static AA As Short = 0
                 If AA = 0 Then
                     ' AA counts the 16-row frames still to send and is fixed on the first tick: 31
                     ' or more rows gives 3, 15 to 30 rows gives 2, and fewer gives 1. Frames go
@@ -394,8 +401,8 @@ Partial Public Class frmMain
                 Dim Y As Short
                 Dim Z As Short
                 If AA = 1 Then
-                    ' AA is lowered before the rows are checked. The early Exit Sub below leaves
-                    ' it lowered, so a later save starts at the next lower block.
+                    ' AA is lowered before the rows are checked, and an early Exit Sub sets it to
+                    ' 0, so a later save starts again at the highest block.
                     AA = 0
 
                     ' Byte 6 is the block number, and slots past the last grid row are sent as
@@ -432,6 +439,7 @@ Partial Public Class frmMain
                                 SerialPortSendDataType = 0
                                 TimerCFG.Interval = FranmeTime
                                 TimerCFG.Enabled = False
+                                AA = 0
                                 MsgBox("第" & 16 + Y + 1 & "行属性名称已被更改请重新选择属性！", MsgBoxStyle.Information, "提示！")
                                 Exit Sub
                             End If
@@ -454,6 +462,7 @@ Partial Public Class frmMain
                                 SerialPortSendDataType = 0
                                 TimerCFG.Interval = FranmeTime
                                 TimerCFG.Enabled = False
+                                AA = 0
                                 MsgBox("第" & 32 + Z + 1 & "行属性名称已被更改请重新选择属性！", MsgBoxStyle.Information, "提示！")
                                 Exit Sub
                             End If

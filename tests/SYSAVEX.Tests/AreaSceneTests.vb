@@ -42,6 +42,36 @@ Public Class AreaSceneTests
             Assert.Equal(3, sent.Count)
             Assert.Contains("area=0 index=0 addr=1 circuit=0", sent(0))
             Assert.Contains("area=1 index=0 addr=1", sent(1))
+
+            ' 断开 during a save, then 连接 and save again: the new save sends every row.
+            ui.DoWhen(Function() gateway.Lines("<< 02").Count = 4, Sub() UiSession.Click(UiSession.Forms.FrmNet.ButtonNet))
+            ui.Run(Sub() UiSession.Click(UiSession.Forms.frmMain.ButtonSaveArea))
+            Assert.True(ui.WaitFor(Function() ui.Messages.Contains("网络端口断开，请重新连接！")))
+            gateway.ConnectClient(ui)
+            ui.Run(Sub() UiSession.Click(UiSession.Forms.frmMain.ButtonSaveArea))
+            Assert.True(ui.WaitFor(Function() ui.Messages.Where(Function(m) m = "保存成功！").Count() = 2))
+            Assert.Equal(sent, gateway.Lines("<< 02").Skip(4))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SaveKeepsEachCircuitsAreaInItsOwnColumn()
+        Using ui As New UiSession()
+            AddDevice(ui, 1, 8, "")
+            ui.Query("UPDATE DevCurcuitArea Set 回路3区域号=?, 回路4区域号=? where DeviceID = 1", "1", "1")
+            ' Device 2's circuit 1 is disabled, so its tree lists circuits 2 and 3 only.
+            AddDevice(ui, 2, 3, "")
+            ui.Query("UPDATE DevCurcuitArea Set 回路1=?, 回路3区域号=? where DeviceID = 2", "False", "1")
+            ui.Run(Sub()
+                       Dim main = UiSession.Forms.frmMain
+                       main.Show()
+                       Assert.Equal({"回路号:2 区域:0#回路2", "回路号:3 区域:1#回路3"}, main.TreeViewWGDev.Nodes(1).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+                       Assert.Equal(System.Drawing.Color.Green, main.TreeViewWGDev.Nodes(1).Nodes(1).ForeColor)
+                       UiSession.Click(main.ButtonSaveArea)
+                   End Sub)
+            Dim columns = "select 回路1区域号,回路2区域号,回路3区域号,回路4区域号,回路5区域号 from DevCurcuitArea where DeviceID = ?"
+            Assert.Equal({"", "", "1", "1", ""}, ui.Query(columns, 1)(0).Select(Function(v) v.ToString()))
+            Assert.Equal({"", "", "1", "", ""}, ui.Query(columns, 2)(0).Select(Function(v) v.ToString()))
         End Using
     End Sub
 
@@ -113,6 +143,34 @@ Public Class AreaSceneTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AClickedSceneShowsItsOwnLevelsAfterAnAreaChangeAndAnAreaWithoutScenesSavesNone()
+        Using ui As New UiSession()
+            AddDevice(ui, 1, 2, "1")
+            ui.Query("INSERT INTO Area (区域号,区域名称) values (?,?)", 2, "Hall")
+            ui.Query("INSERT INTO Scene (AreaID,场景号,场景名称) values (?,?,?)", 1, 1, "Day")
+            ui.Query("INSERT INTO Scene (AreaID,场景号,场景名称) values (?,?,?)", 1, 2, "Night")
+            ui.Query("INSERT INTO SceneCurcuit (DeviceID,SceneID,回路号,亮度值) values (?,?,?,?)", 1, 2, 1, "100")
+            ui.Run(Sub()
+                       Dim main = UiSession.Forms.frmMain
+                       main.Show()
+                       main.TabControl1.SelectedTab = main.TabPage2
+                       main.TabControl2.SelectedTab = main.TabPage6
+                       OpenArea(main, 0)
+                       OpenScene(main, 1)
+                       Assert.Equal("100", main.DataGridViewControlCur.Rows(0).Cells(2).Value)
+                       OpenArea(main, 1)
+                       UiSession.Click(main.ButtonSaveScene)
+                       Assert.False(main.ToolStripProgressBar1.Visible)
+                       OpenArea(main, 0)
+                       Assert.Equal("不受控", main.DataGridViewControlCur.Rows(0).Cells(2).Value)
+                       OpenScene(main, 1)
+                       Assert.Equal("100", main.DataGridViewControlCur.Rows(0).Cells(2).Value)
+                   End Sub)
+            Assert.Contains("没有添加数据！", ui.Messages)
+        End Using
+    End Sub
+
     ''' <summary>Stores a 主机设备 with the given circuits, each in area (or none for ""), as a search does.</summary>
     Private Sub AddDevice(ByVal ui As UiSession, ByVal address As Integer, ByVal circuits As Integer, ByVal area As String)
         ui.Query("INSERT INTO DeviceList (设备地址,设备编号,设备名称,日期,备注) values (?,?,?,?,?)", address, &H1000 + circuits, "主机设备", "2024-01-15", "")
@@ -122,6 +180,12 @@ Public Class AreaSceneTests
             ui.Query("UPDATE DevCurcuitArea Set 回路" & k & "=?, 回路" & k & "区域号=? where DeviceID = ?", "True", area, id)
             ui.Query("INSERT INTO CurcuitName (DeviceID,回路号,回路名称,回路属性) values (?,?,?,?)", id, k, "回路" & k, "空")
         Next
+    End Sub
+
+    ''' <summary>A left click on an area row of the scene tab, which lists the area's scenes.</summary>
+    Private Sub OpenArea(ByVal main As frmMain, ByVal row As Integer)
+        main.DataGridViewSceneArea.CurrentCell = main.DataGridViewSceneArea.Rows(row).Cells(0)
+        UiSession.Raise(main.DataGridViewSceneArea, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
     End Sub
 
     ''' <summary>A left click on a scene row, which lists the scene's circuits.</summary>

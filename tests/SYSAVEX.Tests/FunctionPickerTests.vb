@@ -13,6 +13,15 @@ Public Class FunctionPickerTests
                        Assert.Equal("灯1", control.DataGridView1.Rows(1).Cells(3).Value)
                        Assert.True(picker.IsDisposed)
                        UiSession.Click(control.Button1)
+                       ' A status reply of more circuits than the grid lists fills the rows it has.
+                       Dim reply(0, 30) As Byte
+                       reply(0, 1) = 24
+                       reply(0, 2) = 1
+                       For pair As Integer = 0 To 9
+                           reply(0, pair * 2 + 5) = 1
+                       Next
+                       control.RevCurcuitStatus(reply)
+                       Assert.Equal("已打开", control.DataGridView1.Rows(7).Cells(1).Value)
                    End Sub)
             Assert.True(gateway.WaitLine("04 addr=1 block=0 attrs=FF,32,FF,FF,FF,FF,FF,FF,FF,FF,FF,FF,FF,FF,FF,FF"))
             Assert.Equal("灯1", ui.Query("select 回路属性 from CurcuitName where DeviceID = 1 and 回路号 = 2")(0)(0))
@@ -42,11 +51,23 @@ Public Class FunctionPickerTests
             Dim stored = ui.Query("select 按键号,按键功能,区域号,场景号 from DeviceKeyNameFunTab order by 按键号")
             Assert.Equal(4, stored.Count)
             Assert.Equal({1L, "触发场景", 1L, 1L}, stored(0))
+            ui.Query("INSERT INTO Scene (AreaID,场景号,场景名称) values (?,?,?)", 1, 2, "Night")
             ui.Run(Sub()
                        UiSession.Forms.FrmDeviceSet.Close()
                        UiSession.ClickCell(UiSession.Forms.frmMain.DataGridView1, 2, 5)
                        Assert.Equal("触发场景", UiSession.Forms.FrmDeviceSet.DataGridView1.Rows(0).Cells(5).Value)
                        Assert.Equal("Evening", UiSession.Forms.FrmDeviceSet.DataGridView3.Rows(0).Cells(6).Value)
+
+                       ' Key 2 gets a scene function but no scene: 移除 with both scenes unticked drops
+                       ' key 2's row alone, and 导入 then leaves key 1's mapping as it is.
+                       Dim devSet = UiSession.Forms.FrmDeviceSet
+                       UiSession.ClickCell(devSet.DataGridView1, 1, 5)
+                       UiSession.Click(UiSession.Forms.FrmKeyFunTab.Button1)
+                       UiSession.Raise(devSet.DataGridView1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                       UiSession.Click(devSet.ButtonDel)
+                       Assert.Equal({1, 3, 4}, devSet.DataGridView3.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells(1).Value)))
+                       UiSession.Click(devSet.Button1)
+                       Assert.Equal({"触发场景", "1", "1"}, {3, 4, 5}.Select(Function(c) CStr(devSet.DataGridView3.Rows(0).Cells(c).Value)))
                    End Sub)
         End Using
     End Sub
@@ -108,6 +129,31 @@ Public Class FunctionPickerTests
             Assert.True(ui.WaitFor(Function() Not UiSession.Forms.frmMain.TimerCFG.Enabled))
             Assert.False(ui.Run(Function() UiSession.Forms.frmMain.ToolStripProgressBar1.Visible))
             Assert.Single(gateway.Lines("<< 0B"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AStaleAttributeStopsTheCircuitSaveAndTheNextSaveSendsEveryBlock()
+        Using gateway As New Gateway(), ui As New UiSession()
+            ui.Query("INSERT INTO DeviceList (设备地址,设备编号,设备名称,日期,备注) values (?,?,?,?,?)", 1, &H1000 + 40, "主机设备", "2024-01-15", "")
+            ui.Query("INSERT INTO DevCurcuitArea (DeviceID) values (?)", 1)
+            For k As Integer = 1 To 40
+                ui.Query("UPDATE DevCurcuitArea Set 回路" & k & "=? where DeviceID = ?", "True", 1)
+                ui.Query("INSERT INTO CurcuitName (DeviceID,回路号,回路名称,回路属性) values (?,?,?,?)", 1, k, "回路" & k, If(k = 36, "Old", "空"))
+            Next
+            ui.Run(Sub() UiSession.Forms.frmMain.Show())
+            gateway.ConnectClient(ui)
+            ui.Run(Sub()
+                       UiSession.Click(UiSession.Forms.frmMain.ToolStripButtonDeviceControl)
+                       UiSession.Click(UiSession.Forms.FrmDeviceControl.Button1)
+                   End Sub)
+            Assert.True(ui.WaitFor(Function() ui.Messages.Contains("第36行属性名称已被更改请重新选择属性！")))
+            ui.Run(Sub()
+                       UiSession.Forms.FrmDeviceControl.DataGridView1.Rows(35).Cells(3).Value = "空"
+                       UiSession.Click(UiSession.Forms.FrmDeviceControl.Button1)
+                   End Sub)
+            Assert.True(ui.WaitFor(Function() ui.Messages.Contains("保存成功！")))
+            Assert.Equal({"0", "1", "2"}, gateway.Lines("<< 04").Select(Function(l) l.Split(" "c).First(Function(w) w.StartsWith("block=")).Substring(6)).OrderBy(Function(b) b))
         End Using
     End Sub
 

@@ -67,6 +67,11 @@ Public Class NetworkTests
             ui.Run(Sub()
                        Dim net = UiSession.Forms.FrmNet
                        net.ComboBoxMode.SelectedItem = "服务器"
+                       ' A port that is not a number ends the attempt, and 监听 is offered again.
+                       net.TextBoxIPProt.Text = "80a"
+                       UiSession.Click(net.ButtonServer)
+                       Assert.Equal("监听", net.ButtonServer.Text)
+                       Assert.Equal("异常", UiSession.Forms.frmMain.ToolStripStatusLabel4.Text)
                        net.TextBoxIPProt.Text = CStr(port)
                        UiSession.Click(net.ButtonServer)
                    End Sub)
@@ -81,6 +86,15 @@ Public Class NetworkTests
                 Assert.True(gateway.WaitLine("01 search start"))
                 Assert.True(ui.WaitFor(Function() UiSession.Forms.FrmSearch.DataGridView1.Rows.Count = 3), String.Join("|", gateway.Lines()))
             End Using
+            Assert.True(ui.WaitFor(Function() UiSession.Forms.FrmNet.DataGridView1.Rows.Count = 0))
+
+            ' A client that resets its connection is dropped from the list.
+            Dim client As New System.Net.Sockets.TcpClient("127.0.0.1", port)
+            Assert.True(ui.WaitFor(Function() UiSession.Forms.FrmNet.DataGridView1.Rows.Count = 1))
+            client.LingerState = New System.Net.Sockets.LingerOption(True, 0)
+            client.Close()
+            Assert.True(ui.WaitFor(Function() UiSession.Forms.FrmNet.DataGridView1.Rows.Count = 0))
+            Assert.Equal(0, ui.Run(Function() UiSession.Forms.FrmNet.m_aryClients.Count))
         End Using
     End Sub
 End Class

@@ -3,6 +3,8 @@ Public Class TimerTests
     Public Sub TimePointsAndATimetableSceneAreStoredSentAsOAAndShownAgain()
         Using gateway As New Gateway(), ui As New UiSession()
             ui.Query("INSERT INTO Scene (AreaID,场景号,场景名称) values (?,?,?)", 1, 1, "Evening")
+            ui.Query("INSERT INTO Area (区域号,区域名称) values (?,?)", 2, "Hall")
+            ui.Query("INSERT INTO Scene (AreaID,场景号,场景名称) values (?,?,?)", 2, 1, "Lights")
             ui.Run(Sub() UiSession.Forms.frmMain.Show())
             gateway.ConnectClient(ui)
             ui.Run(Sub()
@@ -21,6 +23,16 @@ Public Class TimerTests
                               scene.DataGridViewTimeScene.CurrentCell = scene.DataGridViewTimeScene.Rows(0).Cells(0)
                               UiSession.ClickCell(scene.DataGridView2, 0, 0)
                               UiSession.Click(scene.Button1)
+                              ' A scene of another area is linked beside the one already linked.
+                              UiSession.ClickCell(scene.DataGridView2, 1, 0)
+                              UiSession.Click(scene.Button1)
+                              Assert.Equal(2, scene.DataGridViewTimeControlScene.Rows.Count)
+                              ' Back on the slot from another one, both its scenes are ticked.
+                              For Each row As Integer In {1, 0}
+                                  scene.DataGridViewTimeScene.CurrentCell = scene.DataGridViewTimeScene.Rows(row).Cells(0)
+                                  UiSession.Raise(scene.DataGridViewTimeScene, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                              Next
+                              Assert.Equal({True, True}, scene.DataGridView2.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CBool(r.Cells(0).Value)))
                               UiSession.Click(scene.ButtonSave)
                           Finally
                               scene.Close()
@@ -28,6 +40,7 @@ Public Class TimerTests
                       End Sub)
             ui.Run(Sub() UiSession.Click(UiSession.Forms.FrmTimer.ButtonScene))
             Assert.True(gateway.WaitLine("0A timetable=1 row=0 code=00 slots=00,FD,FD"))
+            Assert.True(gateway.WaitLine("0A timetable=1 row=1 code=00 slots=FD,00,FD"))
             Assert.True(ui.WaitFor(Function() ui.Messages.Where(Function(m) m = "保存成功！").Count() = 2))
 
             Dim fun As Object = Nothing, linked As Object = Nothing
@@ -42,13 +55,19 @@ Public Class TimerTests
             ui.DoWhen(Function() UiSession.Forms.FrmTimerScene.Visible,
                       Sub()
                           Dim scene = UiSession.Forms.FrmTimerScene
-                          scene.Close()
                           fun = scene.DataGridViewTimeScene.Rows(0).Cells(3).Value
                           linked = scene.DataGridViewTimeControlScene.Rows(0).Cells(6).Value
+                          ' With every link removed, 保存 keeps the slot's function.
+                          scene.DataGridViewTimeScene.CurrentCell = scene.DataGridViewTimeScene.Rows(0).Cells(0)
+                          UiSession.Click(scene.ButtonClear)
+                          UiSession.Click(scene.Button1)
+                          UiSession.Click(scene.ButtonSave)
+                          scene.Close()
                       End Sub)
             ui.Run(Sub() UiSession.Click(UiSession.Forms.FrmTimer.ButtonScene))
             Assert.Equal("触发场景", fun)
             Assert.Equal("Evening", linked)
+            Assert.Equal({"触发场景"}, ui.Query("select 场景功能 from TimerSecenFunction where 时刻表号 = 2 and 场景功能 <> ?", "空").Select(Function(r) r(0)))
         End Using
     End Sub
 

@@ -34,6 +34,11 @@ Public Class UpgradeTests
         Using gateway As New Gateway(), ui As New UiSession()
             ui.Run(Sub() UiSession.Forms.frmMain.Show())
             gateway.ConnectClient(ui)
+            ' Before any device is listed, 保存 has no row to save.
+            ui.Run(Sub()
+                       UiSession.Click(UiSession.Forms.frmMain.ToolStripButtonUpdata)
+                       UiSession.Click(UiSession.Forms.FrmDeviceMacTestSet.Button1)
+                   End Sub)
             OpenMacList(ui, 3)
             Assert.True(gateway.WaitLine("B3 FF start MAC query"))
             ui.Run(Sub()
@@ -50,6 +55,16 @@ Public Class UpgradeTests
                    End Sub)
             Assert.True(gateway.WaitLine("B3 01 set address mac=0A0B0C0D0E0F101112130003 addr=9"))
             Assert.Equal("lobby", ui.Query("select 备注 from DeviceList where 设备地址 = ?", 9).Single()(0))
+
+            ' A device whose remark cell is empty is added with an empty remark.
+            ui.Run(Sub()
+                       Dim grid = UiSession.Forms.FrmDeviceMacTestSet.DataGridView1
+                       grid.Rows(1).Cells(2).Value = 8
+                       grid.CurrentCell = grid.Rows(1).Cells(2)
+                       UiSession.Click(UiSession.Forms.FrmDeviceMacTestSet.Button1)
+                   End Sub)
+            Assert.True(gateway.WaitLine("B3 01 set address mac=0A0B0C0D0E0F101112130002 addr=8"))
+            Assert.Equal("", ui.Query("select 备注 from DeviceList where 设备地址 = ?", 8).Single()(0))
 
             ui.Run(Sub() UiSession.ClickCell(UiSession.Forms.FrmDeviceMacTestSet.DataGridView1, 2, 7))
             Assert.True(gateway.WaitLine("B3 06 blink mac=0A0B0C0D0E0F101112130003 flag=1"))
