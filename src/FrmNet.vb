@@ -221,9 +221,9 @@ Partial Public Class FrmNet
             Dim xClient As Socket = xServer.EndAccept(ar)                              '异步客户端端（xClient）
             m_aryClients.Add(xClient)                                                  '网络缓存
             Dim state As New StateObject                                               '状态对象
-            AddClientToListBox(xClient.RemoteEndPoint.ToString)                        '输出主机地址
-            state.workSocket = xClient                                                 '异步客户端端（xClient）
             state.RemoteName = xClient.RemoteEndPoint.ToString
+            AddClientToListBox(state.RemoteName)                                       '输出主机地址
+            state.workSocket = xClient                                                 '异步客户端端（xClient）
 
             mServer.BeginAccept(AddressOf OnAccepted, mServer)
             ' The receive length of 256 matches StateObject.BufferSize.

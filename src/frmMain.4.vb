@@ -142,7 +142,7 @@ Partial Public Class frmMain
                                     TreeViewWGDev.Nodes.Item(CurcuitIndex).Nodes.Add("回路号:" & (j + 1) & " 区域:" & AreaName & "#" & CurcuitNameReader(3).ToString())
                                     ' Green marks an assigned circuit, and the selection and clear
                                     ' handlers use the colour as that flag.
-                                    TreeViewWGDev.Nodes.Item(CurcuitIndex).Nodes.Item(TreeViewWGDev.Nodes.Item(CurcuitIndex).Nodes.Count - 1).ForeColor = Color.Green
+                                    TreeViewWGDev.Nodes.Item(CurcuitIndex).LastNode.ForeColor = Color.Green
                                     ' DataGridViewDevCur lists only assigned circuits.
                                     ' ButtonSaveArea sends nothing when it is empty.
                                     DataGridViewDevCur.Rows.Add()
