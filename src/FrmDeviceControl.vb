@@ -13,7 +13,7 @@ Public Class FrmDeviceControl
         ' selected.
         Dim DeviceAddr As Short
         Dim DeviceTypeName As String
-        Dim CurcuitNum, CurcuitMaxNum, DeviceLineNum As Integer
+        Dim CurcuitNum, CurcuitMaxNum As Integer
         Dim n As Short
 
         For n = 0 To frmMain.DataGridView1.Rows.Count - 1
@@ -123,8 +123,8 @@ Public Class FrmDeviceControl
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim i, k, n, DevIndex As Short
-        Dim strSql, DeviceName, ComputerAttr As String
-        Dim TempText, TempText2, TempText4 As String
+        Dim strSql As String
+        Dim TempText, TempText4 As String
         Dim TempText5 As String
 
 

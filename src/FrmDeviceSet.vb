@@ -15,7 +15,6 @@ Public Class FrmDeviceSet
     Dim _DeviceID As Long
     Private Sub FrmDeviceSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim SearchField As String   '查询的字段
-        Dim SearchFieldVal As String   '查询的字段值
         Dim AreaNumber As Long
         _DeviceID = 0   '初始化后为0
 
@@ -269,7 +268,6 @@ Public Class FrmDeviceSet
                         Dim DeleteNum() As Short
                         ReDim DeleteNum(DataGridView3.Rows.Count - 1)
                         Dim DeleteCount As Short     '删除个数计数
-                        Dim DeleteEnable As Boolean
                         DeleteCount = 0
                         For i = 0 To DataGridView3.Rows.Count - 1 Step 1
                             If DataGridView3.Rows(i).Cells(0).Value = DataGridView1.CurrentRow.Cells(1).Value And DataGridView3.Rows(i).Cells(1).Value = DataGridView1.CurrentRow.Cells(3).Value Then
@@ -416,7 +414,6 @@ Public Class FrmDeviceSet
                 Dim DeleteNum() As Short
                 ReDim DeleteNum(DataGridView3.Rows.Count - 1)
                 Dim DeleteCount As Short     '删除个数计数
-                Dim DeleteEnable As Boolean
                 DeleteCount = 0
                 For i = 0 To DataGridView3.Rows.Count - 1 Step 1
                     If DataGridView3.Rows(i).Cells(0).Value = DataGridView1.CurrentRow.Cells(1).Value And DataGridView3.Rows(i).Cells(1).Value = DataGridView1.CurrentRow.Cells(3).Value Then
@@ -713,7 +710,6 @@ Public Class FrmDeviceSet
         End If
 
         Dim SearchField As String   '查询的字段
-        Dim SearchFieldVal As String   '查询的字段值
 
         frmMain.ToolStripProgressBar1.Visible = True  '显示状态栏进度条
         ProgressBar1.Visible = True  '打开进度条
@@ -774,7 +770,6 @@ Public Class FrmDeviceSet
     '将保存的数据读取到表格中
     Private Sub ReadDataLoadToTab()
         Dim SearchField As String   '查询的字段
-        Dim SearchFieldVal As String   '查询的字段值
         ' &HFF in both marks that no record has been placed yet.
         Dim Address1 As Short = &HFF      '设备地址
         Dim KeyNumber1 As Short = &HFF    '按键号

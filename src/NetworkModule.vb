@@ -13,7 +13,6 @@ Module NetworkModule
     Public SocketConnectState As Boolean = False
     Public Sockets As Socket
 
-    Private MyReceivedString As String
     Private CreateThread As Thread
 
     Public SerialPortDataSize As Integer = 130
@@ -97,7 +96,7 @@ Module NetworkModule
 
     Public Function rDataChange(ByVal NetRev() As Byte, ByVal len As Short)
         '***************************************************************************
-        Dim I, J As Short
+        Dim I As Short
         Dim myHandle As myDelegate
         For I = 0 To len
             TcpRevBuffer(TcpRevFrmCnt, I) = NetRev(I)

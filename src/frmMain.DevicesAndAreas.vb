@@ -18,7 +18,6 @@ Partial Public Class frmMain
         Dim j As Short
         Dim DeviceItem As String
         Dim SqlText As String
-        Dim DeviceID As Long
         Dim AreaID As Long
         Dim CurSceneNo As Short
 
@@ -94,11 +93,7 @@ Partial Public Class frmMain
         Dim DevCurcuitKey As Short
         Dim DevCurcuitMode As Short
         Dim DevCurcuitModeControl As Short
-        Dim DevCurcuitNum As Short
-        Dim DevCurcuitNameOld As Short
         Dim AreaName As String
-        Dim AreaName_Old As String
-        Dim AreaName_New As String
         Dim CurcuitNameReader As OleDb.OleDbDataReader
         Dim CurcuitIndex As Short
         CurcuitIndex = 0
@@ -136,7 +131,6 @@ Partial Public Class frmMain
                                 ' An empty area column means unassigned. It shows as area 0 and
                                 ' gets no row in DataGridViewDevCur.
                                 If ((AreaName = "")) Then
-                                    AreaName_Old = CurcuitNameReader(3).ToString()
                                     TreeViewWGDev.Nodes(CurcuitIndex).Nodes.Add("回路号:" & (j + 1) & " 区域:0#" & CurcuitNameReader(3).ToString())
                                 Else
                                     TreeViewWGDev.Nodes.Item(CurcuitIndex).Nodes.Add("回路号:" & (j + 1) & " 区域:" & AreaName & "#" & CurcuitNameReader(3).ToString())
@@ -209,7 +203,6 @@ Partial Public Class frmMain
 
     Private Sub DataGridView1_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
         Dim SqlAdd As String
-        Dim imax As Short
         Dim strMaxName As String
 
         If DataGridView1.Rows.Item(e.RowIndex).Cells(6).Value = Nothing Then
@@ -255,7 +248,6 @@ Partial Public Class frmMain
             ' circuit's assignment.
             If (RadioButton1.Checked = True) Then
                 Dim CurcuitTreeViewNodeStr As String
-                Dim AreaManger As String  '区域管理
                 Dim CurArea As String
                 Dim loc As Short
                 Dim CurcuitNo As String   '回路号
@@ -336,7 +328,6 @@ Partial Public Class frmMain
         TreeViewWGDev.SelectedNode.ForeColor = Color.Black
         Dim i As Integer
         Dim CurcuitTreeViewNodeStr As String
-        Dim AreaManger As String  '区域管理
         Dim CurArea As String
         Dim loc As Short
         Dim CurcuitNo As String   '回路号
@@ -390,7 +381,6 @@ Partial Public Class frmMain
         ToolStripProgressBar1.Visible = True
 
         Dim SqlText As String
-        Dim DeviceItem As String
         ' Slots 0 to 47 map to circuits 1 to 48 in the UPDATE below.
         Dim DevID(0 To 48) As String
 
@@ -400,10 +390,8 @@ Partial Public Class frmMain
         Dim DeviceItem1 As String  '全部
         Dim DeviceItem2 As String  '单个
         Dim DeviceNo As String   '设备号
-        Dim DeviceNo1 As Short   '设备号
         Dim DevicePos As Short
         Dim DeviceItemPos As Short
-        Dim DeviceNo2 As String   '设备号
 
         Dim DeviceCircuitNo As String
         Dim CircuitItem As String  '全部
@@ -412,8 +400,6 @@ Partial Public Class frmMain
 
         Dim k As Short
 
-        Dim DevcurArea As String
-        Dim DevNo As String   '新
 
         Dim DevAutoNo As Long
 

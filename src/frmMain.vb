@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports SYSAVEX.WG
 Imports System.Threading
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmMain
