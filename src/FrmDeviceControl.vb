@@ -196,10 +196,10 @@ Public Class FrmDeviceControl
 
 
         ' Nothing is sent here; TimerCFG sends the settings in sequence.
-        SerialPortSendDataType = &H4
+        SerialPortSendDataType = frmMain.CurcuitAttrcfg
         frmMain.TimerCFG.Enabled = True  '定时器，依次发送“设备属性，设备用途，所属小区，所在楼栋，所在楼层，设备回路（名称，属性，属性值）”
         SerialPortSendBuffer(3) = 0
-        SerialPortSendBuffer(4) = &H4  '设置设备回路
+        SerialPortSendBuffer(4) = frmMain.CurcuitAttrcfg  '设置设备回路
         SerialPortSendBuffer(5) = DeviceAddr
 
     End Sub

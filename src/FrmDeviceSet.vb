@@ -759,11 +759,11 @@ Public Class FrmDeviceSet
 
         ' Sending to the devices starts only after the table has been rewritten and the connection
         ' closed.
-        SerialPortSendDataType = &HB
+        SerialPortSendDataType = frmMain.KEYcfg
         '启动发送定时器
         frmMain.TimerCFG.Enabled = True
         SerialPortSendBuffer(3) = &H0
-        SerialPortSendBuffer(4) = &HB
+        SerialPortSendBuffer(4) = frmMain.KEYcfg
 
     End Sub
 

@@ -72,7 +72,7 @@ Public Class FrmTimer
             SerialPortSendDataType = frmMain.SET_TIMER_WORK_DAY1
             frmMain.TimerCFG.Enabled = True
             SerialPortSendBuffer(3) = 0
-            SerialPortSendBuffer(4) = 8
+            SerialPortSendBuffer(4) = frmMain.SET_TIMER_WORK_DAY1
         Else
             MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
             frmMain.ToolStripProgressBar1.Visible = False

@@ -254,10 +254,10 @@ Public Class FrmTimerScene
 
         frmMain.sqlConnection.Close()
         If DataGridViewTimeControlScene.Rows.Count > 0 Then
-            SerialPortSendDataType = 10
+            SerialPortSendDataType = frmMain.SET_TIMER_EVT
             frmMain.TimerCFG.Enabled = True
             SerialPortSendBuffer(3) = 0
-            SerialPortSendBuffer(4) = 10
+            SerialPortSendBuffer(4) = frmMain.SET_TIMER_EVT
         Else
             MsgBox("没有添加数据！", MsgBoxStyle.Information, "提示！")
             frmMain.ToolStripProgressBar1.Visible = False

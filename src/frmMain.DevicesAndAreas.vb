@@ -525,11 +525,11 @@ Partial Public Class frmMain
         If DataGridViewDevCur.Rows.Count > 0 Then
             ' TimerCFG is a Windows Forms timer, so its Tick runs on this thread only after this
             ' handler returns. Setting the buffer after enabling it is therefore still in time.
-            SerialPortSendDataType = 2
+            SerialPortSendDataType = AREAcfg
             TimerCFG.Enabled = True
 
             SerialPortSendBuffer(3) = 0
-            SerialPortSendBuffer(4) = 2
+            SerialPortSendBuffer(4) = AREAcfg
         Else
             MsgBox("没有添加数据！", MsgBoxStyle.Information, "提示！")
             ToolStripProgressBar1.Visible = False

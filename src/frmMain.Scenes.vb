@@ -319,10 +319,10 @@ Partial Public Class frmMain
         MsgBox("最多支持128个回路！", MsgBoxStyle.Information, "提示！")
       Else
         '触发传输
-        SerialPortSendDataType = 3
+        SerialPortSendDataType = SCENEcfg
         TimerCFG.Enabled = True
         SerialPortSendBuffer(3) = &H0
-        SerialPortSendBuffer(4) = &H3
+        SerialPortSendBuffer(4) = SCENEcfg
         ToolStripProgressBar1.Value = 30
         '保存到数据库成功
       End If

@@ -41,7 +41,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
         Select Case SerialPortSendDataType
-            Case 2                                      '保存设备
+            Case AREAcfg                                      '保存设备
 
                 ' Progress counts rows already sent and is computed before row x goes out. With 4
                 ' rows it shows 0, 25, 50, 75, then 100 on the tick that finds no row left, which
@@ -53,7 +53,7 @@ Partial Public Class frmMain
                 End If
 
                 If x < DataGridViewDevCur.Rows.Count Then           '设置控制设备
-                    SerialPortSendBuffer(4) = &H2
+                    SerialPortSendBuffer(4) = AREAcfg
                     ' The grid shows 1-based area and type numbers, and the frame carries them
                     ' 0-based.
                     SerialPortSendBuffer(5) = Val(DataGridViewDevCur.Rows(x).Cells(2).Value) - 1    '区域号
@@ -73,9 +73,9 @@ Partial Public Class frmMain
                     i = i + 1
                     x = x + 1
                     TimerCFG.Interval = FranmeTime
-                    SerialPortSendDataType = 2                      '返回检测
+                    SerialPortSendDataType = AREAcfg                      '返回检测
                 Else                                        '保存完毕
-                    SerialPortSendDataType = 0
+                    SerialPortSendDataType = NULLCFG
                     TimerCFG.Interval = FranmeTime
                     TimerCFG.Enabled = False
                     ' The counters are reset here so the next save starts at row 0 with fresh area
@@ -85,7 +85,7 @@ Partial Public Class frmMain
                     ii = 255
                     MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
                 End If
-            Case 3
+            Case SCENEcfg
                 Dim n As Short
 
                 '保存控制通道
@@ -103,7 +103,7 @@ Partial Public Class frmMain
                                 SerialPortSendBuffer(9 + n) = Int(Val(DataGridViewControlCur.Rows(n).Cells(2).Value) * 2.5)
                             End If
                         Next
-                        SerialPortSendBuffer(4) = &H3
+                        SerialPortSendBuffer(4) = SCENEcfg
                         SerialPortSendBuffer(5) = Val(DataGridViewSceneArea.CurrentRow.Cells(0).Value) - 1
                         SerialPortSendBuffer(6) = Val(DataGridViewScene.CurrentRow.Cells(2).Value) - 1
                         SerialPortSendBuffer(7) = &H0
@@ -113,7 +113,7 @@ Partial Public Class frmMain
                         Cmd = 1
                         ' Progress here is fixed per frame: 30, 60, 80, then 100.
                         ToolStripProgressBar1.Value = 30
-                        SerialPortSendDataType = 3
+                        SerialPortSendDataType = SCENEcfg
                         TimerCFG.Interval = FranmeTime
                         TimerCFG.Enabled = True
                     ElseIf Cmd = 1 Then
@@ -138,19 +138,19 @@ Partial Public Class frmMain
                         Else
                             Cmd = 2
                         End If
-                        SerialPortSendBuffer(4) = &H3
+                        SerialPortSendBuffer(4) = SCENEcfg
                         SerialPortSendBuffer(5) = Val(DataGridViewSceneArea.CurrentRow.Cells(0).Value) - 1
                         SerialPortSendBuffer(6) = Val(DataGridViewScene.CurrentRow.Cells(2).Value) - 1
                         SerialPortSendBuffer(7) = &H0
                         Data_Send(41)
                         If Cmd = 2 Then
                             ToolStripProgressBar1.Value = 60
-                            SerialPortSendDataType = 3
+                            SerialPortSendDataType = SCENEcfg
                             TimerCFG.Interval = FranmeTime
                             TimerCFG.Enabled = True
                         Else
                             ToolStripProgressBar1.Value = 100
-                            SerialPortSendDataType = 0
+                            SerialPortSendDataType = NULLCFG
                             TimerCFG.Interval = FranmeTime
                             TimerCFG.Enabled = False
                             MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
@@ -174,19 +174,19 @@ Partial Public Class frmMain
                         Else
                             Cmd = 3
                         End If
-                        SerialPortSendBuffer(4) = &H3
+                        SerialPortSendBuffer(4) = SCENEcfg
                         SerialPortSendBuffer(5) = Val(DataGridViewSceneArea.CurrentRow.Cells(0).Value) - 1
                         SerialPortSendBuffer(6) = Val(DataGridViewScene.CurrentRow.Cells(2).Value) - 1
                         SerialPortSendBuffer(7) = &H0
                         Data_Send(41)
                         If Cmd = 3 Then
                             ToolStripProgressBar1.Value = 80
-                            SerialPortSendDataType = 3
+                            SerialPortSendDataType = SCENEcfg
                             TimerCFG.Interval = FranmeTime
                             TimerCFG.Enabled = True
                         Else
                             ToolStripProgressBar1.Value = 100
-                            SerialPortSendDataType = 0
+                            SerialPortSendDataType = NULLCFG
                             TimerCFG.Interval = FranmeTime
                             TimerCFG.Enabled = False
                             MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
@@ -211,13 +211,13 @@ Partial Public Class frmMain
                             ' The fourth frame is always the last, and both paths return Cmd to 0.
                             Cmd = 0
                         End If
-                        SerialPortSendBuffer(4) = &H3
+                        SerialPortSendBuffer(4) = SCENEcfg
                         SerialPortSendBuffer(5) = Val(DataGridViewSceneArea.CurrentRow.Cells(0).Value) - 1
                         SerialPortSendBuffer(6) = Val(DataGridViewScene.CurrentRow.Cells(2).Value) - 1
                         SerialPortSendBuffer(7) = &H0
                         Data_Send(41)
                         ToolStripProgressBar1.Value = 100
-                        SerialPortSendDataType = 0
+                        SerialPortSendDataType = NULLCFG
                         TimerCFG.Interval = FranmeTime
                         TimerCFG.Enabled = False
                         MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
@@ -238,12 +238,12 @@ Partial Public Class frmMain
                             SerialPortSendBuffer(9 + n) = &HFD      '不受控
                         Next
                     End If
-                    SerialPortSendBuffer(4) = &H3
+                    SerialPortSendBuffer(4) = SCENEcfg
                     SerialPortSendBuffer(5) = Val(DataGridViewSceneArea.CurrentRow.Cells(0).Value) - 1
                     SerialPortSendBuffer(6) = Val(DataGridViewScene.CurrentRow.Cells(2).Value) - 1
                     SerialPortSendBuffer(7) = &H0
                     Data_Send(41)
-                    SerialPortSendDataType = 0
+                    SerialPortSendDataType = NULLCFG
                     TimerCFG.Interval = FranmeTime
                     TimerCFG.Enabled = False
                     ToolStripProgressBar1.Value = 100
@@ -254,7 +254,7 @@ Partial Public Class frmMain
                     ToolStripProgressBar1.Visible = False
                     ToolStripProgressBar1.Value = 0
                 End If
-            Case 11     '保存设备
+            Case KEYcfg     '保存设备
 
                 ' Both bars show rows handled so far. Merged rows advance DeviceRow by more than
                 ' one, so progress can jump.
@@ -287,7 +287,7 @@ Partial Public Class frmMain
                             FrmDeviceSet.ProgressBar1.Value = 0
                             ToolStripProgressBar1.Visible = False
                             ToolStripProgressBar1.Value = 0
-                            SerialPortSendDataType = 0
+                            SerialPortSendDataType = NULLCFG
                             TimerCFG.Interval = FranmeTime
                             TimerCFG.Enabled = False
                             MsgBox("第" & DeviceRow + 1 & "行属性名称已被更改请重新选择属性！", MsgBoxStyle.Information, "提示！")
@@ -350,7 +350,7 @@ Partial Public Class frmMain
                             FrmDeviceSet.ProgressBar1.Value = 0
                             ToolStripProgressBar1.Visible = False
                             ToolStripProgressBar1.Value = 0
-                            SerialPortSendDataType = 0
+                            SerialPortSendDataType = NULLCFG
                             TimerCFG.Interval = FranmeTime
                             TimerCFG.Enabled = False
                             MsgBox("第" & DeviceRow + 1 & "行属性名称已被更改请重新选择属性！", MsgBoxStyle.Information, "提示！")
@@ -366,16 +366,16 @@ Partial Public Class frmMain
 
                     DeviceRow = DeviceRow + 1
                     TimerCFG.Interval = FranmeTime
-                    SerialPortSendDataType = 11                      '返回检测
+                    SerialPortSendDataType = KEYcfg                      '返回检测
                 Else                                        '保存完毕
-                    SerialPortSendDataType = 0
+                    SerialPortSendDataType = NULLCFG
                     TimerCFG.Interval = FranmeTime
                     TimerCFG.Enabled = False
                     DeviceRow = 0
                     MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
                 End If
 
-            Case 4
+            Case CurcuitAttrcfg
                 If AA = 0 Then
                     ' AA counts the 16-row frames still to send and is fixed on the first tick: 31
                     ' or more rows gives 3, 15 to 30 rows gives 2, and fewer gives 1. Frames go
@@ -414,7 +414,7 @@ Partial Public Class frmMain
                             If FrmEditFunTab.SearchFun(FrmDeviceControl.DataGridView1.Rows(q).Cells(3).Value.ToString) = "" Then      '属性名称被改
                                 ToolStripProgressBar1.Visible = False
                                 ToolStripProgressBar1.Value = 0
-                                SerialPortSendDataType = 0
+                                SerialPortSendDataType = NULLCFG
                                 TimerCFG.Interval = FranmeTime
                                 TimerCFG.Enabled = False
                                 MsgBox("第" & q + 1 & "行属性名称已被更改请重新选择属性！", MsgBoxStyle.Information, "提示！")
@@ -436,7 +436,7 @@ Partial Public Class frmMain
                             If FrmEditFunTab.SearchFun(FrmDeviceControl.DataGridView1.Rows(16 + Y).Cells(3).Value.ToString) = "" Then      '属性名称被改
                                 ToolStripProgressBar1.Visible = False
                                 ToolStripProgressBar1.Value = 0
-                                SerialPortSendDataType = 0
+                                SerialPortSendDataType = NULLCFG
                                 TimerCFG.Interval = FranmeTime
                                 TimerCFG.Enabled = False
                                 AA = 0
@@ -459,7 +459,7 @@ Partial Public Class frmMain
                             If FrmEditFunTab.SearchFun(FrmDeviceControl.DataGridView1.Rows(32 + Z).Cells(3).Value.ToString) = "" Then      '属性名称被改
                                 ToolStripProgressBar1.Visible = False
                                 ToolStripProgressBar1.Value = 0
-                                SerialPortSendDataType = 0
+                                SerialPortSendDataType = NULLCFG
                                 TimerCFG.Interval = FranmeTime
                                 TimerCFG.Enabled = False
                                 AA = 0
@@ -477,16 +477,16 @@ Partial Public Class frmMain
                 Data_Send(23)
                 If AA > 0 Then
                     TimerCFG.Interval = FranmeTime
-                    SerialPortSendDataType = 4
+                    SerialPortSendDataType = CurcuitAttrcfg
                 Else
 
-                    SerialPortSendDataType = 0
+                    SerialPortSendDataType = NULLCFG
                     TimerCFG.Interval = FranmeTime
                     TimerCFG.Enabled = False
                     MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
                 End If
 
-            Case 10                                     '设置时间场景事件
+            Case SET_TIMER_EVT                                     '设置时间场景事件
                 ToolStripProgressBar1.Value = 100 / FrmTimerScene.DataGridViewTimeControlScene.Rows.Count * ChannelType
                 If ToolStripProgressBar1.Value = 100 Then
                     ToolStripProgressBar1.Visible = False
@@ -514,15 +514,15 @@ Partial Public Class frmMain
                     Data_Send(56)
                     ChannelType = ChannelType + 1
                     TimerCFG.Interval = FranmeTime
-                    SerialPortSendDataType = 10
+                    SerialPortSendDataType = SET_TIMER_EVT
                 Else                                        '保存完毕
-                    SerialPortSendDataType = 0
+                    SerialPortSendDataType = NULLCFG
                     TimerCFG.Interval = FranmeTime
                     TimerCFG.Enabled = False
                     ChannelType = 0
                     MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
                 End If
-            Case 8                                      '设置定时
+            Case SET_TIMER_WORK_DAY1                                      '设置定时
                 ' This uses the same progress scheme as the device save: rows sent so far over the
                 ' row count.
                 ToolStripProgressBar1.Value = 100 / FrmTimer.DataGridViewWorkDay.Rows.Count * Second
@@ -571,9 +571,9 @@ Partial Public Class frmMain
                     Data_Send(10)
                     Second = Second + 1
                     TimerCFG.Interval = FranmeTime
-                    SerialPortSendDataType = 8                      '返回检测
+                    SerialPortSendDataType = SET_TIMER_WORK_DAY1                      '返回检测
                 Else                                        '保存完毕
-                    SerialPortSendDataType = 0
+                    SerialPortSendDataType = NULLCFG
                     TimerCFG.Interval = FranmeTime
                     TimerCFG.Enabled = False
                     Second = 0
