@@ -4,7 +4,7 @@ Public Class FrmDeviceSet
     ''' FrmKeyFunTab is opened from the function column. Closing it here keeps it from outliving
     ''' this window.
     ''' </summary>
-    Private Sub FrmDeviceSe_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
+    Private Sub FrmDeviceSet_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
         FrmKeyFunTab.Close()
     End Sub
 

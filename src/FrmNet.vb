@@ -226,8 +226,7 @@ Partial Public Class FrmNet
             state.workSocket = xClient                                                 '异步客户端端（xClient）
 
             mServer.BeginAccept(AddressOf OnAccepted, mServer)
-            ' The receive length of 256 matches StateObject.BufferSize.
-            xClient.BeginReceive(state.buffer, 0, 256, 0, AddressOf ReadCallback, state)
+            xClient.BeginReceive(state.buffer, 0, StateObject.BufferSize, 0, AddressOf ReadCallback, state)
         Catch ex As Exception
 
         End Try
@@ -255,7 +254,7 @@ Partial Public Class FrmNet
         AddRecvToTextBox(state.buffer.Take(AsynCount).ToArray())
         ' The same buffer is reused. The next receive is posted only after the blocking Invoke in
         ' AddRecvToTextBox has handed this data on.
-        s.BeginReceive(state.buffer, 0, 256, 0, AddressOf ReadCallback, state)
+        s.BeginReceive(state.buffer, 0, StateObject.BufferSize, 0, AddressOf ReadCallback, state)
 
     End Sub
 
@@ -275,12 +274,12 @@ Partial Public Class FrmNet
 
     End Sub
 
-    Public Delegate Sub DeletClientFromList(ByVal strName As String)
+    Public Delegate Sub DeleteClientFromList(ByVal strName As String)
     Private Sub DeleteClientFromListBox(ByVal s As String)
 
 
         If (DataGridView1.IsHandleCreated AndAlso DataGridView1.InvokeRequired) Then
-            Dim d As New DeletClientFromList(AddressOf DeleteClientFromListBox)
+            Dim d As New DeleteClientFromList(AddressOf DeleteClientFromListBox)
             Me.Invoke(d, New Object() {s})
         Else
             If DataGridView1.Rows.Count > 0 Then

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Net.Sockets
 
 Public Class FrmUpdata
-    Dim senden As Short = 0                         '发送状态
+    Dim sendState As Short = 0                         '发送状态
     Dim byteslen As Long = 0                        '发送数据长度
     Public DeviceMac(12) As Byte                    '表示欲更新的设备mac号
     Dim upgrade As Boolean = False                  '是否正在更新
@@ -44,7 +44,7 @@ Public Class FrmUpdata
         Timer1.Enabled = True
         Timer1.Interval = 10
 
-        senden = 0               '第一包数据
+        sendState = 0               '第一包数据
         ' Stopping Timer2 keeps the countdown from disabling Send or re-enabling the bootloader
         ' button during the upload.
         Timer2.Interval = 1000
@@ -60,12 +60,12 @@ Public Class FrmUpdata
             total = buf(0, 5) * 256 * 256 * 256 + buf(0, 6) * 256 * 256 + buf(0, 7) * 256 + buf(0, 8)
             Label1.Text = CStr(total) + "byte"
 
-            If (senden = 1) Then
-                senden = 0
+            If (sendState = 1) Then
+                sendState = 0
                 Timer1.Enabled = True
                 Timer1.Interval = 10
-            ElseIf (senden = 2) Then
-                senden = 3
+            ElseIf (sendState = 2) Then
+                sendState = 3
                 Timer1.Enabled = True
                 Timer1.Interval = 4000
             End If
@@ -74,7 +74,7 @@ Public Class FrmUpdata
     End Sub
 
     ''' <summary>
-    ''' Upload state machine driven by senden. 0 means send the next packet. 1 or 2 means a packet
+    ''' Upload state machine driven by sendState. 0 means send the next packet. 1 or 2 means a packet
     ''' is waiting for its acknowledgement. 3 means the last packet was confirmed, so the restart
     ''' command is sent. If the timer fires while still in state 1 or 2, 3500 ms passed with no
     ''' acknowledgement and the update fails.
@@ -82,11 +82,11 @@ Public Class FrmUpdata
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         '分包发送数据
         Dim br As BinaryReader
-        Dim lenght As Short
+        Dim length As Short
         Dim buf() As Byte
         Dim fs As System.IO.FileStream
 
-        If (senden = 1 Or senden = 2) Then
+        If (sendState = 1 Or sendState = 2) Then
             Timer1.Enabled = False
             Timer1.Interval = 100
             ProgressBarUpdata.Value = 0
@@ -94,8 +94,8 @@ Public Class FrmUpdata
             Buttonsend.Enabled = False
             TextBoxrcv.Text = TextBoxrcv.Text + "更新失败！" & Chr(13) + Chr(10)
             Exit Sub
-        ElseIf (senden = 3) Then
-            senden = 0
+        ElseIf (sendState = 3) Then
+            sendState = 0
             SerialPortSendBuffer(4) = &HEE
             SerialPortSendBuffer(5) = &H3
             For i = 0 To 11
@@ -126,11 +126,11 @@ Public Class FrmUpdata
         ' Uses >= so a file whose size is an exact multiple of 1024 also ends through this branch.
         ' byteslen is reset so the next upload starts from offset 0.
         If (byteslen + 1024) >= fs.Length Then
-            lenght = fs.Length - byteslen
-            buf = br.ReadBytes(lenght)
-            updata_Send(buf, lenght - 1)
+            length = fs.Length - byteslen
+            buf = br.ReadBytes(length)
+            updata_Send(buf, length - 1)
             byteslen = 0
-            senden = 2
+            sendState = 2
             Timer1.Enabled = True
             Timer1.Interval = 3500
             br.Close()
@@ -148,7 +148,7 @@ Public Class FrmUpdata
         br.Close()
         fs.Close()
 
-        senden = 1
+        sendState = 1
         Timer1.Enabled = True
         Timer1.Interval = 3500
     End Sub
@@ -224,7 +224,7 @@ Public Class FrmUpdata
         End If
     End Sub
 
-    Dim timeSetp As Short
+    Dim timeStep As Short
     Private Sub Buttonbootloader_Click(sender As System.Object, e As System.EventArgs) Handles Buttonbootloader.Click
         '进入bootloader
         If (frmMain.ToolStripProgressBar1.Visible = True) Then
@@ -250,7 +250,7 @@ Public Class FrmUpdata
         Timer2.Enabled = True
         Timer2.Interval = 3000
         TextBoxrcv.Text = TextBoxrcv.Text + "系统重新启动请稍等3秒钟..." + Chr(13) + Chr(10)
-        timeSetp = 3
+        timeStep = 3
     End Sub
 
     ''' <summary>
@@ -259,7 +259,7 @@ Public Class FrmUpdata
     ''' disables Send again and re-enables the bootloader button.
     ''' </summary>
     Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs) Handles Timer2.Tick
-        If (timeSetp = 3) Then
+        If (timeStep = 3) Then
             Buttonsend.Text = "发送文件"
             Buttonsend.Enabled = False
             Timer2.Interval = 1000
@@ -273,8 +273,8 @@ Public Class FrmUpdata
 
             frmMain.Data_Send(18)
 
-            timeSetp = timeSetp - 1
-        ElseIf (timeSetp = 0) Then
+            timeStep = timeStep - 1
+        ElseIf (timeStep = 0) Then
             Buttonsend.Enabled = False
             Timer2.Interval = 1000
             Timer2.Enabled = False
@@ -282,14 +282,14 @@ Public Class FrmUpdata
             Buttonbootloader.Enabled = True
             Exit Sub
         Else
-            timeSetp = timeSetp - 1
+            timeStep = timeStep - 1
             Timer2.Interval = 1000
             Timer2.Enabled = True
         End If
 
         Buttonsend.Enabled = True
-        Buttonsend.Text = "发送文件" + CStr(timeSetp)
-        TextBoxrcv.Text = TextBoxrcv.Text + "发送倒计时:" + CStr(timeSetp) + Chr(13) + Chr(10)
+        Buttonsend.Text = "发送文件" + CStr(timeStep)
+        TextBoxrcv.Text = TextBoxrcv.Text + "发送倒计时:" + CStr(timeStep) + Chr(13) + Chr(10)
 
     End Sub
 

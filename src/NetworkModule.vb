@@ -75,7 +75,7 @@ Module NetworkModule
     End Sub
 
     Private Sub SocketThreadProcess()
-        Dim RevstrAry(256) As Byte
+        Dim RevstrAry(TcpRevByteSize) As Byte
         Dim I As Short
         Try
             If Sockets.Connected Then
@@ -154,7 +154,7 @@ Module NetworkModule
                     End If
                 Next
                 TcpRevFrmCnt = TcpRevFrmCnt - 1
-                Call RevDataPrcess()
+                Call RevDataProcess()
             End If
             If RevDataFlg = True Then
                 RevDataFlg = False : TcpRevGetDataFlg = True
@@ -162,12 +162,12 @@ Module NetworkModule
         End If
     End Sub
 
-    Sub RevDataPrcess()
+    Sub RevDataProcess()
         Dim RevData As Byte
         Dim I, J As Integer
         If TcpRevFrmCnt > 0 Then
             For I = 0 To TcpRevFrmCnt
-                For J = 0 To (256)
+                For J = 0 To TcpRevByteSize
                     TcpRevBuffer(I, J) = TcpRevBuffer(I + 1, J)
                 Next
                 TcpRevLen(I) = TcpRevLen(I + 1)
@@ -206,7 +206,7 @@ Module NetworkModule
                     End If
                 Next
                 TcpRevFrmCnt = TcpRevFrmCnt - 1
-                Call RevDataPrcess()
+                Call RevDataProcess()
                 If RevDataFlg = True Then
                     RevDataFlg = False : TcpRevGetDataFlg = True
                 End If

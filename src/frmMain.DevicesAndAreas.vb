@@ -251,8 +251,8 @@ Partial Public Class frmMain
                 Dim CurArea As String
                 Dim loc As Short
                 Dim CurcuitNo As String   '回路号
-                Dim DevicedName1 As String   '设备名
-                Dim DevicedNo As String   '设备号
+                Dim DeviceName As String   '设备名
+                Dim DeviceNo As String   '设备号
                 Dim CurcuitAren1 As String
                 Dim CurcuitAren2 As String
                 Dim CurcuitAren3 As String
@@ -262,12 +262,12 @@ Partial Public Class frmMain
                 CurcuitAren3 = TreeViewWGDev.SelectedNode.Text
                 CurcuitAren1 = Trim(CurcuitTreeViewNodeStr)
 
-                ' The parent text is "address name". DevicedNo keeps the trailing space, which the
+                ' The parent text is "address name". DeviceNo keeps the trailing space, which the
                 ' numeric conversions ignore.
                 loc = InStr(Trim(CurcuitTreeViewNodeStr), " ")
-                DevicedNo = Mid(CurcuitAren1, 1, loc)
+                DeviceNo = Mid(CurcuitAren1, 1, loc)
 
-                DevicedName1 = Mid(CurcuitAren1, loc + 1, Len(Trim(CurcuitTreeViewNodeStr)) - loc)
+                DeviceName = Mid(CurcuitAren1, loc + 1, Len(Trim(CurcuitTreeViewNodeStr)) - loc)
 
                 CurcuitAren2 = Trim(CurcuitAren3)
                 loc = InStr(Trim(CurcuitAren3), ":")
@@ -290,8 +290,8 @@ Partial Public Class frmMain
                     TreeViewWGDev.SelectedNode.Text = Replace(CurcuitAren2, CurcuitAren4 & "#", CurArea & "#")
 
                     DataGridViewDevCur.Rows.Add()
-                    DataGridViewDevCur.Rows(DataGridViewDevCur.Rows.Count - 1).Cells(0).Value = DevicedNo
-                    DataGridViewDevCur.Rows(DataGridViewDevCur.Rows.Count - 1).Cells(1).Value = DevicedName1
+                    DataGridViewDevCur.Rows(DataGridViewDevCur.Rows.Count - 1).Cells(0).Value = DeviceNo
+                    DataGridViewDevCur.Rows(DataGridViewDevCur.Rows.Count - 1).Cells(1).Value = DeviceName
                     DataGridViewDevCur.Rows(DataGridViewDevCur.Rows.Count - 1).Cells(2).Value = CurArea
                     DataGridViewDevCur.Rows(DataGridViewDevCur.Rows.Count - 1).Cells(3).Value = CurcuitNo
                     DataGridViewDevCur.Rows(DataGridViewDevCur.Rows.Count - 1).Cells(4).Value = CurcuitAren1
@@ -331,8 +331,8 @@ Partial Public Class frmMain
         Dim CurArea As String
         Dim loc As Short
         Dim CurcuitNo As String   '回路号
-        Dim DevicedName1 As String   '设备名
-        Dim DevicedNo As String   '设备号
+        Dim DeviceName As String   '设备名
+        Dim DeviceNo As String   '设备号
         Dim CurcuitAren1 As String
         Dim CurcuitAren2 As String
         Dim CurcuitAren3 As String
@@ -343,9 +343,9 @@ Partial Public Class frmMain
         CurcuitAren1 = Trim(CurcuitTreeViewNodeStr)
 
         loc = InStr(Trim(CurcuitTreeViewNodeStr), " ")
-        DevicedNo = Mid(CurcuitAren1, 1, loc)
+        DeviceNo = Mid(CurcuitAren1, 1, loc)
 
-        DevicedName1 = Mid(CurcuitAren1, loc + 1, Len(Trim(CurcuitTreeViewNodeStr)) - loc)
+        DeviceName = Mid(CurcuitAren1, loc + 1, Len(Trim(CurcuitTreeViewNodeStr)) - loc)
 
         CurcuitAren2 = Trim(CurcuitAren3)
         loc = InStr(Trim(CurcuitAren3), ":")
@@ -361,7 +361,7 @@ Partial Public Class frmMain
         ' left as it is.
         TreeViewWGDev.SelectedNode.Text = Replace(CurcuitAren2, "区域:" & CurcuitAren4, "区域:0", 1)
         For i = 0 To (DataGridViewDevCur.Rows.Count - 1)
-            If Val(DataGridViewDevCur.Rows(i).Cells(0).Value) = DevicedNo And Val(DataGridViewDevCur.Rows(i).Cells(3).Value) = CurcuitNo Then
+            If Val(DataGridViewDevCur.Rows(i).Cells(0).Value) = DeviceNo And Val(DataGridViewDevCur.Rows(i).Cells(3).Value) = CurcuitNo Then
                 ' Exit For is needed because RemoveAt shifts the later rows, and the upper bound
                 ' fixed at loop start would run past the end.
                 DataGridViewDevCur.Rows.RemoveAt(i)

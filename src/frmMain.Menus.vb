@@ -8,7 +8,7 @@ Partial Public Class frmMain
 
 
 #Region "新增"
-    Private Sub ToolStripBshuttonTimer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonTimer.Click
+    Private Sub ToolStripButtonTimer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonTimer.Click
         FrmTimer.Show()
     End Sub
 

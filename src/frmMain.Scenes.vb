@@ -172,10 +172,10 @@ Partial Public Class frmMain
       ' 读取区域ID
       AreaID = DataReader(0)
       ' 读取场景号
-      Dim SeneNo As Int16
-      SeneNo = DataGridViewScene.Rows(index).Cells(2).Value
+      Dim SceneNo As Int16
+      SceneNo = DataGridViewScene.Rows(index).Cells(2).Value
       '获取场景ID
-      sqlstr = "select * from Scene where AreaID = " & AreaID & " AND 场景号=" & SeneNo
+      sqlstr = "select * from Scene where AreaID = " & AreaID & " AND 场景号=" & SceneNo
       SqlCommand = New System.Data.OleDb.OleDbCommand(sqlstr, sqlConnection)
       DataReader = SqlCommand.ExecuteReader
       If DataReader.Read() Then

@@ -13,28 +13,28 @@ Partial Public Class frmMain
     Private Sub TimerCFG_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerCFG.Tick
         ' These Static counters keep each save's position across ticks. Only this method can reset
         ' them, which each case does when its save completes.
-        Static ChannelType As Short
-        Static Cmd As Short
+        Static TimeSceneRow As Short
+        Static SceneBlock As Short
         Static DeviceRow As Short
-        Static x As Short
-        Static Second As Short
-        Static i As Short = 0                   '判断当前配置到第几个
-        Static ii As Integer = 255              '通道号记数器
-        Static AA As Short = 0
+        Static DevCurRow As Short
+        Static WorkDayRow As Short
+        Static IndexInArea As Short = 0                   '判断当前配置到第几个
+        Static LastArea As Integer = 255              '通道号记数器
+        Static BlocksLeft As Short = 0
 
         ' On disconnect the timer stops and the Static counters are reset, so a save started after
         ' reconnecting begins again at its first row.
         If Not SocketConnectState Then                  '网口是否连接
-            TimerCFG.Interval = FranmeTime
+            TimerCFG.Interval = FrameTime
             TimerCFG.Enabled = False
-            ChannelType = 0
-            Cmd = 0
+            TimeSceneRow = 0
+            SceneBlock = 0
             DeviceRow = 0
-            x = 0
-            Second = 0
-            i = 0
-            ii = 255
-            AA = 0
+            DevCurRow = 0
+            WorkDayRow = 0
+            IndexInArea = 0
+            LastArea = 255
+            BlocksLeft = 0
             ToolStripProgressBar1.Visible = False
             ToolStripProgressBar1.Value = 0
             MsgBox("网络端口断开，请重新连接！", MsgBoxStyle.Information, "提示！")
@@ -43,46 +43,46 @@ Partial Public Class frmMain
         Select Case SerialPortSendDataType
             Case AREAcfg                                      '保存设备
 
-                ' Progress counts rows already sent and is computed before row x goes out. With 4
+                ' Progress counts rows already sent and is computed before row DevCurRow goes out. With 4
                 ' rows it shows 0, 25, 50, 75, then 100 on the tick that finds no row left, which
                 ' hides the bar.
-                ToolStripProgressBar1.Value = 100 / DataGridViewDevCur.Rows.Count * x
+                ToolStripProgressBar1.Value = 100 / DataGridViewDevCur.Rows.Count * DevCurRow
                 If ToolStripProgressBar1.Value = 100 Then
                     ToolStripProgressBar1.Visible = False
                     ToolStripProgressBar1.Value = 0
                 End If
 
-                If x < DataGridViewDevCur.Rows.Count Then           '设置控制设备
+                If DevCurRow < DataGridViewDevCur.Rows.Count Then           '设置控制设备
                     SerialPortSendBuffer(4) = AREAcfg
                     ' The grid shows 1-based area and type numbers, and the frame carries them
                     ' 0-based.
-                    SerialPortSendBuffer(5) = Val(DataGridViewDevCur.Rows(x).Cells(2).Value) - 1    '区域号
+                    SerialPortSendBuffer(5) = Val(DataGridViewDevCur.Rows(DevCurRow).Cells(2).Value) - 1    '区域号
                     ' Byte 6 is an index within the area. It restarts at 0 whenever the area
                     ' number differs from the previous row's, so only consecutive rows of one area
-                    ' get consecutive indices. ii starts at 255, so the first row counts as a new
+                    ' get consecutive indices. LastArea starts at 255, so the first row counts as a new
                     ' area.
-                    If ii <> SerialPortSendBuffer(5) Then                                       '通道号
-                        ii = SerialPortSendBuffer(5)
-                        i = 0
+                    If LastArea <> SerialPortSendBuffer(5) Then                                       '通道号
+                        LastArea = SerialPortSendBuffer(5)
+                        IndexInArea = 0
                     End If
-                    SerialPortSendBuffer(6) = i
-                    SerialPortSendBuffer(7) = Val(DataGridViewDevCur.Rows(x).Cells(0).Value)    '设备地址
-                    SerialPortSendBuffer(8) = Val(DataGridViewDevCur.Rows(x).Cells(3).Value) - 1    '设备类型
+                    SerialPortSendBuffer(6) = IndexInArea
+                    SerialPortSendBuffer(7) = Val(DataGridViewDevCur.Rows(DevCurRow).Cells(0).Value)    '设备地址
+                    SerialPortSendBuffer(8) = Val(DataGridViewDevCur.Rows(DevCurRow).Cells(3).Value) - 1    '设备类型
 
                     Data_Send(9)
-                    i = i + 1
-                    x = x + 1
-                    TimerCFG.Interval = FranmeTime
+                    IndexInArea = IndexInArea + 1
+                    DevCurRow = DevCurRow + 1
+                    TimerCFG.Interval = FrameTime
                     SerialPortSendDataType = AREAcfg                      '返回检测
                 Else                                        '保存完毕
                     SerialPortSendDataType = NULLCFG
-                    TimerCFG.Interval = FranmeTime
+                    TimerCFG.Interval = FrameTime
                     TimerCFG.Enabled = False
                     ' The counters are reset here so the next save starts at row 0 with fresh area
                     ' tracking.
-                    x = 0
-                    i = 0
-                    ii = 255
+                    DevCurRow = 0
+                    IndexInArea = 0
+                    LastArea = 255
                     MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
                 End If
             Case SCENEcfg
@@ -91,7 +91,7 @@ Partial Public Class frmMain
                 '保存控制通道
                 If DataGridViewControlCur.Rows.Count - 1 > 31 Then
 
-                    If Cmd = 0 Then
+                    If SceneBlock = 0 Then
                         For n = 0 To 31
                             ' An empty cell or 不受控 sends &HFD, which marks the channel as not
                             ' controlled.
@@ -107,16 +107,16 @@ Partial Public Class frmMain
                         SerialPortSendBuffer(5) = Val(DataGridViewSceneArea.CurrentRow.Cells(0).Value) - 1
                         SerialPortSendBuffer(6) = Val(DataGridViewScene.CurrentRow.Cells(2).Value) - 1
                         SerialPortSendBuffer(7) = &H0
-                        SerialPortSendBuffer(8) = Val(Cmd)
+                        SerialPortSendBuffer(8) = SceneBlock
                         ' 41 bytes are a 9-byte header plus 32 levels.
                         Data_Send(41)
-                        Cmd = 1
+                        SceneBlock = 1
                         ' Progress here is fixed per frame: 30, 60, 80, then 100.
                         ToolStripProgressBar1.Value = 30
                         SerialPortSendDataType = SCENEcfg
-                        TimerCFG.Interval = FranmeTime
+                        TimerCFG.Interval = FrameTime
                         TimerCFG.Enabled = True
-                    ElseIf Cmd = 1 Then
+                    ElseIf SceneBlock = 1 Then
                         For n = 32 To DataGridViewControlCur.Rows.Count - 1
                             If DataGridViewControlCur.Rows(n).Cells(2).Value = "" Or DataGridViewControlCur.Rows(n).Cells(2).Value = "不受控" Then
                                 SerialPortSendBuffer(9 + n - 32) = &HFD      '不受控
@@ -124,39 +124,39 @@ Partial Public Class frmMain
                                 SerialPortSendBuffer(9 + n - 32) = Int(Val(DataGridViewControlCur.Rows(n).Cells(2).Value) * 2.5)
                             End If
                         Next
-                        SerialPortSendBuffer(8) = Val(Cmd)
+                        SerialPortSendBuffer(8) = SceneBlock
 
                         ' Slots past the last row are padded with &HFD so all 32 level bytes are
-                        ' set. When the rows run out here, Cmd returns to 0 and the save ends.
+                        ' set. When the rows run out here, SceneBlock returns to 0 and the save ends.
                         ' Example: with 50 rows this frame fills slots 0 to 17 and pads slots 18
                         ' to 31.
                         If DataGridViewControlCur.Rows.Count - 1 < 64 Then
                             For n = DataGridViewControlCur.Rows.Count To 63
                                 SerialPortSendBuffer(9 + n - 32) = &HFD      '不受控
                             Next
-                            Cmd = 0
+                            SceneBlock = 0
                         Else
-                            Cmd = 2
+                            SceneBlock = 2
                         End If
                         SerialPortSendBuffer(4) = SCENEcfg
                         SerialPortSendBuffer(5) = Val(DataGridViewSceneArea.CurrentRow.Cells(0).Value) - 1
                         SerialPortSendBuffer(6) = Val(DataGridViewScene.CurrentRow.Cells(2).Value) - 1
                         SerialPortSendBuffer(7) = &H0
                         Data_Send(41)
-                        If Cmd = 2 Then
+                        If SceneBlock = 2 Then
                             ToolStripProgressBar1.Value = 60
                             SerialPortSendDataType = SCENEcfg
-                            TimerCFG.Interval = FranmeTime
+                            TimerCFG.Interval = FrameTime
                             TimerCFG.Enabled = True
                         Else
                             ToolStripProgressBar1.Value = 100
                             SerialPortSendDataType = NULLCFG
-                            TimerCFG.Interval = FranmeTime
+                            TimerCFG.Interval = FrameTime
                             TimerCFG.Enabled = False
                             MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
                         End If
 
-                    ElseIf Cmd = 2 Then
+                    ElseIf SceneBlock = 2 Then
                         For n = 64 To DataGridViewControlCur.Rows.Count - 1
                             If DataGridViewControlCur.Rows(n).Cells(2).Value = "" Or DataGridViewControlCur.Rows(n).Cells(2).Value = "不受控" Then
                                 SerialPortSendBuffer(9 + n - 64) = &HFD      '不受控
@@ -164,35 +164,35 @@ Partial Public Class frmMain
                                 SerialPortSendBuffer(9 + n - 64) = Int(Val(DataGridViewControlCur.Rows(n).Cells(2).Value) * 2.5)
                             End If
                         Next
-                        SerialPortSendBuffer(8) = Val(Cmd)
+                        SerialPortSendBuffer(8) = SceneBlock
 
                         If DataGridViewControlCur.Rows.Count - 1 < 96 Then
                             For n = DataGridViewControlCur.Rows.Count To 95
                                 SerialPortSendBuffer(9 + n - 64) = &HFD      '不受控
                             Next
-                            Cmd = 0
+                            SceneBlock = 0
                         Else
-                            Cmd = 3
+                            SceneBlock = 3
                         End If
                         SerialPortSendBuffer(4) = SCENEcfg
                         SerialPortSendBuffer(5) = Val(DataGridViewSceneArea.CurrentRow.Cells(0).Value) - 1
                         SerialPortSendBuffer(6) = Val(DataGridViewScene.CurrentRow.Cells(2).Value) - 1
                         SerialPortSendBuffer(7) = &H0
                         Data_Send(41)
-                        If Cmd = 3 Then
+                        If SceneBlock = 3 Then
                             ToolStripProgressBar1.Value = 80
                             SerialPortSendDataType = SCENEcfg
-                            TimerCFG.Interval = FranmeTime
+                            TimerCFG.Interval = FrameTime
                             TimerCFG.Enabled = True
                         Else
                             ToolStripProgressBar1.Value = 100
                             SerialPortSendDataType = NULLCFG
-                            TimerCFG.Interval = FranmeTime
+                            TimerCFG.Interval = FrameTime
                             TimerCFG.Enabled = False
                             MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
                         End If
 
-                    ElseIf Cmd = 3 Then
+                    ElseIf SceneBlock = 3 Then
                         For n = 96 To DataGridViewControlCur.Rows.Count - 1
                             If DataGridViewControlCur.Rows(n).Cells(2).Value = "" Or DataGridViewControlCur.Rows(n).Cells(2).Value = "不受控" Then
                                 SerialPortSendBuffer(9 + n - 96) = &HFD      '不受控
@@ -200,16 +200,16 @@ Partial Public Class frmMain
                                 SerialPortSendBuffer(9 + n - 96) = Int(Val(DataGridViewControlCur.Rows(n).Cells(2).Value) * 2.5)
                             End If
                         Next
-                        SerialPortSendBuffer(8) = Val(Cmd)
+                        SerialPortSendBuffer(8) = SceneBlock
 
                         If DataGridViewControlCur.Rows.Count - 1 < 128 Then
                             For n = DataGridViewControlCur.Rows.Count To 127
                                 SerialPortSendBuffer(9 + n - 96) = &HFD      '不受控
                             Next
-                            Cmd = 0
+                            SceneBlock = 0
                         Else
-                            ' The fourth frame is always the last, and both paths return Cmd to 0.
-                            Cmd = 0
+                            ' The fourth frame is always the last, and both paths return SceneBlock to 0.
+                            SceneBlock = 0
                         End If
                         SerialPortSendBuffer(4) = SCENEcfg
                         SerialPortSendBuffer(5) = Val(DataGridViewSceneArea.CurrentRow.Cells(0).Value) - 1
@@ -218,7 +218,7 @@ Partial Public Class frmMain
                         Data_Send(41)
                         ToolStripProgressBar1.Value = 100
                         SerialPortSendDataType = NULLCFG
-                        TimerCFG.Interval = FranmeTime
+                        TimerCFG.Interval = FrameTime
                         TimerCFG.Enabled = False
                         MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
                     End If
@@ -244,7 +244,7 @@ Partial Public Class frmMain
                     SerialPortSendBuffer(7) = &H0
                     Data_Send(41)
                     SerialPortSendDataType = NULLCFG
-                    TimerCFG.Interval = FranmeTime
+                    TimerCFG.Interval = FrameTime
                     TimerCFG.Enabled = False
                     ToolStripProgressBar1.Value = 100
                     MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
@@ -288,7 +288,7 @@ Partial Public Class frmMain
                             ToolStripProgressBar1.Visible = False
                             ToolStripProgressBar1.Value = 0
                             SerialPortSendDataType = NULLCFG
-                            TimerCFG.Interval = FranmeTime
+                            TimerCFG.Interval = FrameTime
                             TimerCFG.Enabled = False
                             MsgBox("第" & DeviceRow + 1 & "行属性名称已被更改请重新选择属性！", MsgBoxStyle.Information, "提示！")
                             DeviceRow = 0
@@ -351,7 +351,7 @@ Partial Public Class frmMain
                             ToolStripProgressBar1.Visible = False
                             ToolStripProgressBar1.Value = 0
                             SerialPortSendDataType = NULLCFG
-                            TimerCFG.Interval = FranmeTime
+                            TimerCFG.Interval = FrameTime
                             TimerCFG.Enabled = False
                             MsgBox("第" & DeviceRow + 1 & "行属性名称已被更改请重新选择属性！", MsgBoxStyle.Information, "提示！")
                             DeviceRow = 0
@@ -365,33 +365,33 @@ Partial Public Class frmMain
                     End If
 
                     DeviceRow = DeviceRow + 1
-                    TimerCFG.Interval = FranmeTime
+                    TimerCFG.Interval = FrameTime
                     SerialPortSendDataType = KEYcfg                      '返回检测
                 Else                                        '保存完毕
                     SerialPortSendDataType = NULLCFG
-                    TimerCFG.Interval = FranmeTime
+                    TimerCFG.Interval = FrameTime
                     TimerCFG.Enabled = False
                     DeviceRow = 0
                     MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
                 End If
 
             Case CurcuitAttrcfg
-                If AA = 0 Then
-                    ' AA counts the 16-row frames still to send and is fixed on the first tick: 31
+                If BlocksLeft = 0 Then
+                    ' BlocksLeft counts the 16-row frames still to send and is fixed on the first tick: 31
                     ' or more rows gives 3, 15 to 30 rows gives 2, and fewer gives 1. Frames go
                     ' out highest block first, so rows 32 to 47 are sent before rows 0 to 15.
                     If FrmDeviceControl.DataGridView1.Rows.Count >= 31 Then       '近程
-                        AA = 3
+                        BlocksLeft = 3
                     ElseIf FrmDeviceControl.DataGridView1.Rows.Count >= 15 Then   '远程
-                        AA = 2
+                        BlocksLeft = 2
                     Else                                                        '超远
-                        AA = 1
+                        BlocksLeft = 1
                     End If
                 End If
 
                 ' Progress is set before the frame goes out. With three frames it shows 33 and
-                ' then 50, and the bar is hidden on the last frame (AA = 1).
-                ToolStripProgressBar1.Value = 100 / (AA)
+                ' then 50, and the bar is hidden on the last frame (BlocksLeft = 1).
+                ToolStripProgressBar1.Value = 100 / (BlocksLeft)
                 If ToolStripProgressBar1.Value = 100 Then
                     ToolStripProgressBar1.Visible = False
                     ToolStripProgressBar1.Value = 0
@@ -400,10 +400,10 @@ Partial Public Class frmMain
                 Dim q As Short
                 Dim Y As Short
                 Dim Z As Short
-                If AA = 1 Then
-                    ' AA is lowered before the rows are checked, and an early Exit Sub sets it to
+                If BlocksLeft = 1 Then
+                    ' BlocksLeft is lowered before the rows are checked, and an early Exit Sub sets it to
                     ' 0, so a later save starts again at the highest block.
-                    AA = 0
+                    BlocksLeft = 0
 
                     ' Byte 6 is the block number, and slots past the last grid row are sent as
                     ' &HFF. Only rows 0 to 47 are ever sent.
@@ -415,7 +415,7 @@ Partial Public Class frmMain
                                 ToolStripProgressBar1.Visible = False
                                 ToolStripProgressBar1.Value = 0
                                 SerialPortSendDataType = NULLCFG
-                                TimerCFG.Interval = FranmeTime
+                                TimerCFG.Interval = FrameTime
                                 TimerCFG.Enabled = False
                                 MsgBox("第" & q + 1 & "行属性名称已被更改请重新选择属性！", MsgBoxStyle.Information, "提示！")
                                 Exit Sub
@@ -426,8 +426,8 @@ Partial Public Class frmMain
                         End If
                     Next
 
-                ElseIf AA = 2 Then
-                    AA = 1
+                ElseIf BlocksLeft = 2 Then
+                    BlocksLeft = 1
 
                     SerialPortSendBuffer(6) = &H1
                     For Y = 0 To 15
@@ -437,9 +437,9 @@ Partial Public Class frmMain
                                 ToolStripProgressBar1.Visible = False
                                 ToolStripProgressBar1.Value = 0
                                 SerialPortSendDataType = NULLCFG
-                                TimerCFG.Interval = FranmeTime
+                                TimerCFG.Interval = FrameTime
                                 TimerCFG.Enabled = False
-                                AA = 0
+                                BlocksLeft = 0
                                 MsgBox("第" & 16 + Y + 1 & "行属性名称已被更改请重新选择属性！", MsgBoxStyle.Information, "提示！")
                                 Exit Sub
                             End If
@@ -449,8 +449,8 @@ Partial Public Class frmMain
                             SerialPortSendBuffer(7 + Y) = &HFF
                         End If
                     Next
-                ElseIf AA = 3 Then
-                    AA = 2
+                ElseIf BlocksLeft = 3 Then
+                    BlocksLeft = 2
 
                     SerialPortSendBuffer(6) = &H2
                     For Z = 0 To 15
@@ -460,9 +460,9 @@ Partial Public Class frmMain
                                 ToolStripProgressBar1.Visible = False
                                 ToolStripProgressBar1.Value = 0
                                 SerialPortSendDataType = NULLCFG
-                                TimerCFG.Interval = FranmeTime
+                                TimerCFG.Interval = FrameTime
                                 TimerCFG.Enabled = False
-                                AA = 0
+                                BlocksLeft = 0
                                 MsgBox("第" & 32 + Z + 1 & "行属性名称已被更改请重新选择属性！", MsgBoxStyle.Information, "提示！")
                                 Exit Sub
                             End If
@@ -475,19 +475,19 @@ Partial Public Class frmMain
                 End If
 
                 Data_Send(23)
-                If AA > 0 Then
-                    TimerCFG.Interval = FranmeTime
+                If BlocksLeft > 0 Then
+                    TimerCFG.Interval = FrameTime
                     SerialPortSendDataType = CurcuitAttrcfg
                 Else
 
                     SerialPortSendDataType = NULLCFG
-                    TimerCFG.Interval = FranmeTime
+                    TimerCFG.Interval = FrameTime
                     TimerCFG.Enabled = False
                     MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
                 End If
 
             Case SET_TIMER_EVT                                     '设置时间场景事件
-                ToolStripProgressBar1.Value = 100 / FrmTimerScene.DataGridViewTimeControlScene.Rows.Count * ChannelType
+                ToolStripProgressBar1.Value = 100 / FrmTimerScene.DataGridViewTimeControlScene.Rows.Count * TimeSceneRow
                 If ToolStripProgressBar1.Value = 100 Then
                     ToolStripProgressBar1.Visible = False
                     ToolStripProgressBar1.Value = 0
@@ -495,37 +495,37 @@ Partial Public Class frmMain
                 Dim QQ As Short
                 ' This sends one frame per row. Unlike case 11, no rows are merged, and each frame
                 ' has a single slot set among 48 &HFD slots.
-                If ChannelType < FrmTimerScene.DataGridViewTimeControlScene.Rows.Count Then
+                If TimeSceneRow < FrmTimerScene.DataGridViewTimeControlScene.Rows.Count Then
 
                     ' Byte 5 comes from LabelID, so every row in this save carries the same id,
                     ' sent 0-based.
                     SerialPortSendBuffer(5) = Val(FrmTimerScene.LabelID.Text) - 1
-                    SerialPortSendBuffer(6) = Val(FrmTimerScene.DataGridViewTimeControlScene.Rows(ChannelType).Cells(0).Value) - 1       '通道号
+                    SerialPortSendBuffer(6) = Val(FrmTimerScene.DataGridViewTimeControlScene.Rows(TimeSceneRow).Cells(0).Value) - 1       '通道号
                     ' GetAttrVal takes the cell text directly here, without the SearchFun name
                     ' check used in cases 11 and 4.
-                    SerialPortSendBuffer(7) = FrmDeviceSet.GetAttrVal(FrmTimerScene.DataGridViewTimeControlScene.Rows(ChannelType).Cells(3).Value.ToString)
+                    SerialPortSendBuffer(7) = FrmDeviceSet.GetAttrVal(FrmTimerScene.DataGridViewTimeControlScene.Rows(TimeSceneRow).Cells(3).Value.ToString)
 
                     For QQ = 0 To 47                                             '写入数组全空
                         SerialPortSendBuffer(8 + QQ) = &HFD
                     Next
 
-                    SerialPortSendBuffer(8 + Val(FrmTimerScene.DataGridViewTimeControlScene.Rows(ChannelType).Cells(4).Value) - 1) = Val(FrmTimerScene.DataGridViewTimeControlScene.Rows(ChannelType).Cells(5).Value) - 1
+                    SerialPortSendBuffer(8 + Val(FrmTimerScene.DataGridViewTimeControlScene.Rows(TimeSceneRow).Cells(4).Value) - 1) = Val(FrmTimerScene.DataGridViewTimeControlScene.Rows(TimeSceneRow).Cells(5).Value) - 1
 
                     Data_Send(56)
-                    ChannelType = ChannelType + 1
-                    TimerCFG.Interval = FranmeTime
+                    TimeSceneRow = TimeSceneRow + 1
+                    TimerCFG.Interval = FrameTime
                     SerialPortSendDataType = SET_TIMER_EVT
                 Else                                        '保存完毕
                     SerialPortSendDataType = NULLCFG
-                    TimerCFG.Interval = FranmeTime
+                    TimerCFG.Interval = FrameTime
                     TimerCFG.Enabled = False
-                    ChannelType = 0
+                    TimeSceneRow = 0
                     MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
                 End If
             Case SET_TIMER_WORK_DAY1                                      '设置定时
                 ' This uses the same progress scheme as the device save: rows sent so far over the
                 ' row count.
-                ToolStripProgressBar1.Value = 100 / FrmTimer.DataGridViewWorkDay.Rows.Count * Second
+                ToolStripProgressBar1.Value = 100 / FrmTimer.DataGridViewWorkDay.Rows.Count * WorkDayRow
                 If ToolStripProgressBar1.Value = 100 Then
                     ToolStripProgressBar1.Visible = False
                     ToolStripProgressBar1.Value = 0
@@ -540,9 +540,9 @@ Partial Public Class frmMain
                 Dim a2 As Short
                 Dim a3 As Short
 
-                If Second < FrmTimer.DataGridViewWorkDay.Rows.Count Then           '设置定时
+                If WorkDayRow < FrmTimer.DataGridViewWorkDay.Rows.Count Then           '设置定时
 
-                    strYear = Trim(FrmTimer.DataGridViewWorkDay.Rows(Second).Cells(2).Value)  '取出事件
+                    strYear = Trim(FrmTimer.DataGridViewWorkDay.Rows(WorkDayRow).Cells(2).Value)  '取出事件
 
                     ' The date cell must contain 年, 月 and 日. Without 年, intPos is 0 and Mid gets
                     ' length -1, which raises an exception.
@@ -566,17 +566,17 @@ Partial Public Class frmMain
                     a3 = Val(a1) \ 10
                     SerialPortSendBuffer(7) = Val(a1) Mod 10      '日
                     SerialPortSendBuffer(7) += a3 * 16
-                    SerialPortSendBuffer(8) = Val(FrmTimer.DataGridViewWorkDay.Rows(Second).Cells(0).Value)      '事件
-                    SerialPortSendBuffer(9) = Val(FrmTimer.DataGridViewWorkDay.Rows(Second).Cells(3).Value) - 1
+                    SerialPortSendBuffer(8) = Val(FrmTimer.DataGridViewWorkDay.Rows(WorkDayRow).Cells(0).Value)      '事件
+                    SerialPortSendBuffer(9) = Val(FrmTimer.DataGridViewWorkDay.Rows(WorkDayRow).Cells(3).Value) - 1
                     Data_Send(10)
-                    Second = Second + 1
-                    TimerCFG.Interval = FranmeTime
+                    WorkDayRow = WorkDayRow + 1
+                    TimerCFG.Interval = FrameTime
                     SerialPortSendDataType = SET_TIMER_WORK_DAY1                      '返回检测
                 Else                                        '保存完毕
                     SerialPortSendDataType = NULLCFG
-                    TimerCFG.Interval = FranmeTime
+                    TimerCFG.Interval = FrameTime
                     TimerCFG.Enabled = False
-                    Second = 0
+                    WorkDayRow = 0
                     MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
                 End If
         End Select

@@ -73,7 +73,7 @@ Partial Public Class frmMain
     ''' </summary>
     Public SqlCommand As OleDbCommand
     Public DataReader As OleDbDataReader
-    Dim FranmeTime As Integer = 200
+    Dim FrameTime As Integer = 200
 
     ''' <summary>
     ''' Field initializers such as the connections above run before this body. The WithEvents
