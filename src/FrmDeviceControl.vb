@@ -92,7 +92,7 @@ Public Class FrmDeviceControl
 
         If pBuf(0, 2) <> DeviceAddr Then Exit Sub 'The device addr is not correct.
         ' A length of 4 or less carries no circuit pairs.
-        If pBuf(0, 1) <= 4 Then Exit Sub 'The cirbuit status is invalid!
+        If pBuf(0, 1) <= 4 Then Exit Sub 'The circuit status is invalid!
 
         ' Each circuit is a byte pair from byte 4: a mode byte, then a value byte. Byte 1 is the
         ' length, so 10 gives i = 0 to 2, which is three pairs in bytes 4 to 9. Row i is the i-th
@@ -124,7 +124,7 @@ Public Class FrmDeviceControl
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim i, k, n, DevIndex As Short
         Dim strSql As String
-        Dim TempText, TempText4 As String
+        Dim TempText As String
         Dim TempText5 As String
 
 
@@ -160,7 +160,6 @@ Public Class FrmDeviceControl
                         TempText5 = Trim(TempText)
                         k = InStr(TempText5, "#")
                         ' The circuit name is the text after '#', and only that part is replaced.
-                        TempText4 = Mid(TempText, k + 1, Len(TempText) - k)
                         frmMain.TreeViewWGDev.Nodes(i).Nodes(DevIndex).Text = Mid(TempText, 1, k) & DataGridView1.Rows(DevIndex).Cells(2).Value  '管理模式下改变后的回路名称
                     Next
                 Else

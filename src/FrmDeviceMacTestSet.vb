@@ -12,7 +12,7 @@ Public Class FrmDeviceMacTestSet
     ''' appends a row), 2 address just sent (replies only update the address of the row with the
     ''' same MAC).
     ''' </summary>
-    Dim flg As Short
+    Dim QueryState As Short
 
     '关闭事件
     Private Sub FrmDeviceMacTestSet_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
@@ -43,7 +43,7 @@ Public Class FrmDeviceMacTestSet
         End If
 
         ' Set before the send so that replies arriving afterwards are appended as new rows.
-        flg = 1
+        QueryState = 1
         Button6.Enabled = False
         Button7.Enabled = True
         Button1.Enabled = True
@@ -66,7 +66,7 @@ Public Class FrmDeviceMacTestSet
             Exit Sub
         End If
 
-        flg = 0
+        QueryState = 0
 
         Button7.Enabled = False
         Button1.Enabled = False
@@ -81,7 +81,7 @@ Public Class FrmDeviceMacTestSet
 
     '保存地址数据
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim mac(12), num(2) As Byte
+        Dim mac(12) As Byte
         Dim i As Short
         Dim s As String
 
@@ -92,7 +92,7 @@ Public Class FrmDeviceMacTestSet
 
         ' With no device listed there is no row to save.
         If DataGridView1.CurrentRow Is Nothing Then Exit Sub
-        flg = 2
+        QueryState = 2
 
         '先判断地址是否重复，重复的话是否覆盖当前地址
         If frmMain.DataGridView1.Rows.Count > 0 Then
@@ -221,7 +221,7 @@ Public Class FrmDeviceMacTestSet
             String.Format("{0:X2}", pBuf(0, 15)) & String.Format("{0:X2}", pBuf(0, 16))
 
         '寻找重复物理地址
-        If flg = 2 Then
+        If QueryState = 2 Then
             ' s is bytes 5..16 as 24 uppercase hex digits; it is both the row key matched here and
             ' what StringToHexArray turns back into bytes when sending.
             For i = 0 To DataGridView1.Rows.Count - 1
@@ -283,7 +283,7 @@ Public Class FrmDeviceMacTestSet
             '关闭设备查找
             Call Button7_Click(sender, e)
 
-            If flg = 0 Then        '查询完毕之后才行
+            If QueryState = 0 Then        '查询完毕之后才行
                 FrmUpdata.TopMost = True
                 Me.TopMost = False
                 If FrmUpdata.showflag = True Then
@@ -306,7 +306,7 @@ Public Class FrmDeviceMacTestSet
             End If
         ElseIf e.ColumnIndex = 7 Then   '触发闪烁提示
             ' Blinking needs the devices to be in query mode, so it is refused when idle.
-            If flg = 0 Then
+            If QueryState = 0 Then
                 MsgBox("请在查询设备状态下操作！", MsgBoxStyle.Information, "提示！")
             Else
                 If DataGridView1.CurrentRow.Cells(7).Value.ToString = "提示灯" Then

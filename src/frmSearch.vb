@@ -33,22 +33,22 @@ Public Class FrmSearch
             TimerOverTimeCnt = 0
         End If
 
-        Dim Priority As Integer
-        Dim strSDevNo As String = " "
-        Dim strSIndex As String
-        Dim MinLookTime As Integer
-        Dim wSearchCmd As Integer
+        Dim InputCount As Integer
+        Dim DeviceTypeName As String = " "
+        Dim Version As String
+        Dim OutputCount As Integer
+        Dim DeviceNumber As Integer
 
-        wSearchCmd = pBuf(0, 6) * &H100 + pBuf(0, 7)
-        frmMain.DeviceNumberToDeviceTypeName(wSearchCmd, strSDevNo, Priority, MinLookTime)
-        strSIndex = String.Format("{0:X2}", pBuf(0, 8)) + String.Format("{0:X2}", pBuf(0, 9)) + "-" + String.Format("{0:X2}", pBuf(0, 10)) + "-" + String.Format("{0:X2}", pBuf(0, 11))
+        DeviceNumber = pBuf(0, 6) * &H100 + pBuf(0, 7)
+        frmMain.DeviceNumberToDeviceTypeName(DeviceNumber, DeviceTypeName, InputCount, OutputCount)
+        Version = String.Format("{0:X2}", pBuf(0, 8)) + String.Format("{0:X2}", pBuf(0, 9)) + "-" + String.Format("{0:X2}", pBuf(0, 10)) + "-" + String.Format("{0:X2}", pBuf(0, 11))
 
         DataGridView1.Rows.Add()
         DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(0).Value = DataGridView1.Rows.Count
         DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(1).Value = pBuf(0, 5)
-        DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(2).Value = wSearchCmd
-        DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(3).Value = strSDevNo
-        DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(4).Value = strSIndex
+        DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(2).Value = DeviceNumber
+        DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(3).Value = DeviceTypeName
+        DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(4).Value = Version
     End Sub
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
