@@ -50,7 +50,7 @@ Public Class FrmEditFunTab
             frmMain.sqlConnection.Close()
         End Try
         LoadFunData()
-        MsgBox("保存成功！", 64, "提示！")
+        MsgBox("保存成功！", MsgBoxStyle.Information, "提示！")
     End Sub
 
     Sub LoadFunData()

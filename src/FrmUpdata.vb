@@ -92,7 +92,7 @@ Public Class FrmUpdata
             ProgressBarUpdata.Value = 0
             Buttonbootloader.Enabled = True
             Buttonsend.Enabled = False
-            TextBoxrcv.Text = TextBoxrcv.Text + "更新失败！" & Chr(13) + Chr(10)
+            TextBoxrcv.Text = TextBoxrcv.Text + "更新失败！" & vbCrLf
             Exit Sub
         ElseIf (sendState = 3) Then
             sendState = 0
@@ -106,7 +106,7 @@ Public Class FrmUpdata
             Timer1.Enabled = False
             ProgressBarUpdata.Value = 0
             Button1.Enabled = True
-            TextBoxrcv.Text = TextBoxrcv.Text + "发送完成，请检查接收到的数据与源文件数据大小一致。" & Chr(13) + Chr(10)
+            TextBoxrcv.Text = TextBoxrcv.Text + "发送完成，请检查接收到的数据与源文件数据大小一致。" & vbCrLf
             Buttonbootloader.Enabled = True
             Buttonsend.Enabled = False
             upgrade = False
@@ -163,17 +163,17 @@ Public Class FrmUpdata
             MsgBox("设备正在升级中，请稍后！", MsgBoxStyle.Information, "提示！")
             Exit Sub
         End If
-        TextBoxrcv.Text = "请先打开.BIN文件点击进入bootloader！然后点击发送！！！" & Chr(13) + Chr(10)
+        TextBoxrcv.Text = "请先打开.BIN文件点击进入bootloader！然后点击发送！！！" & vbCrLf
         Buttonbootloader.Enabled = True
         Buttonsend.Enabled = False
         Button1.Enabled = False
 
         '提取MAC号
-        TextBoxrcv.Text = TextBoxrcv.Text + "当前升级的设备参数：" & Chr(13) + Chr(10)
-        TextBoxrcv.Text = TextBoxrcv.Text + "唯一MAC： " & FrmDeviceMacTestSet.DataGridView1.CurrentRow.Cells(1).Value & Chr(13) + Chr(10)
-        TextBoxrcv.Text = TextBoxrcv.Text + "地址：    " & FrmDeviceMacTestSet.DataGridView1.CurrentRow.Cells(2).Value & Chr(13) + Chr(10)
-        TextBoxrcv.Text = TextBoxrcv.Text + "设备名称：" & FrmDeviceMacTestSet.DataGridView1.CurrentRow.Cells(4).Value & Chr(13) + Chr(10)
-        TextBoxrcv.Text = TextBoxrcv.Text + "版本日期：" & FrmDeviceMacTestSet.DataGridView1.CurrentRow.Cells(5).Value & Chr(13) + Chr(10)
+        TextBoxrcv.Text = TextBoxrcv.Text + "当前升级的设备参数：" & vbCrLf
+        TextBoxrcv.Text = TextBoxrcv.Text + "唯一MAC： " & FrmDeviceMacTestSet.DataGridView1.CurrentRow.Cells(1).Value & vbCrLf
+        TextBoxrcv.Text = TextBoxrcv.Text + "地址：    " & FrmDeviceMacTestSet.DataGridView1.CurrentRow.Cells(2).Value & vbCrLf
+        TextBoxrcv.Text = TextBoxrcv.Text + "设备名称：" & FrmDeviceMacTestSet.DataGridView1.CurrentRow.Cells(4).Value & vbCrLf
+        TextBoxrcv.Text = TextBoxrcv.Text + "版本日期：" & FrmDeviceMacTestSet.DataGridView1.CurrentRow.Cells(5).Value & vbCrLf
         TextBoxrcv.SelectionStart = Len(TextBoxrcv.Text)
 
         frmMain.StringToHexArray(FrmDeviceMacTestSet.DataGridView1.CurrentRow.Cells(1).Value, DeviceMac)
@@ -249,7 +249,7 @@ Public Class FrmUpdata
         Buttonbootloader.Enabled = False
         Timer2.Enabled = True
         Timer2.Interval = 3000
-        TextBoxrcv.Text = TextBoxrcv.Text + "系统重新启动请稍等3秒钟..." + Chr(13) + Chr(10)
+        TextBoxrcv.Text = TextBoxrcv.Text + "系统重新启动请稍等3秒钟..." + vbCrLf
         timeStep = 3
     End Sub
 
@@ -289,7 +289,7 @@ Public Class FrmUpdata
 
         Buttonsend.Enabled = True
         Buttonsend.Text = "发送文件" + CStr(timeStep)
-        TextBoxrcv.Text = TextBoxrcv.Text + "发送倒计时:" + CStr(timeStep) + Chr(13) + Chr(10)
+        TextBoxrcv.Text = TextBoxrcv.Text + "发送倒计时:" + CStr(timeStep) + vbCrLf
 
     End Sub
 
